@@ -156,9 +156,9 @@ Public Class CCom
     End Sub
 
     '智能温度校准：读取温度仪表主显示编号和温度仪表副显示编号（PV）/电阻器（FieldDevVar）测量值
-    Public Sub SiTCReadCodeInWrkThread(ByVal addr As Byte, ByVal frm As frmSi_TC)
+    Public Sub SiTCReadCodeInWrkThread(ByVal addr As Byte, ByVal frm As frmCap_TC)
         Try
-            Dim tProc As New delSiTCReadCodeResult(AddressOf frm.Disp_Code)
+            Dim tProc As New delSiTCReadCodeResult(AddressOf frm.Disp_ADC)
             If Me.Cmd_133_P(addr) = True Then
                 frm.Invoke(tProc, addr, True, m_Device_Param(addr))
             Else
@@ -183,9 +183,9 @@ Public Class CCom
 
 
     '智能线性校准：读AD码
-    Public Sub SiLinearReadADInWrkThread(ByVal addr As Byte, ByVal frm As frmSi_Linear)
+    Public Sub SiLinearReadADInWrkThread(ByVal addr As Byte, ByVal frm As frmCap_Linear)
         Try
-            Dim tProc As New delSiLinearReadADResult(AddressOf frm.Disp_Code)
+            Dim tProc As New delSiLinearReadADResult(AddressOf frm.Disp_ADC)
             If Me.Cmd_131_P(addr) = True Then
                 frm.Invoke(tProc, addr, True, m_Device_Param(addr))
             Else

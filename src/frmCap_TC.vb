@@ -385,11 +385,12 @@ Public Class frmCap_TC
     End Sub
     Private Sub ImportTempValue(ByVal dAddress As Byte)          '采集温度对应的压力AD值 
         Dim Count As Byte = CType(cmbCount.Text, Byte)
+        Dim fTemp As Single = If(m_Device_Connection(dAddress).byDevId = 3, m_Device_Param(dAddress).fSVCode, m_Device_Param(dAddress).fSV)
         Select Case cmbTemp.Text
             Case "低温"
                 ' Every point overwrites Tadc(Count), but the fit and the display read only index
                 ' 1. The zone temperature in use is therefore the one taken last at point 1.
-                m_Device_Param(dAddress).TC_LT_Tadc(Count) = m_Device_Param(dAddress).fSV   '赋值温度值
+                m_Device_Param(dAddress).TC_LT_Tadc(Count) = fTemp   '赋值温度值
                 If Not chkIgnoreBack.Checked Then                                           '不忽略回程时
                     Select Case cmbUP_Down.Text
                         Case "上行程"
@@ -402,7 +403,7 @@ Public Class frmCap_TC
                     m_Device_Param(dAddress).TC_LT_Padc_Back(Count) = m_Device_Param(dAddress).fPVCode
                 End If
             Case "常温"
-                m_Device_Param(dAddress).TC_MT_Tadc(Count) = m_Device_Param(dAddress).fSV
+                m_Device_Param(dAddress).TC_MT_Tadc(Count) = fTemp
                 ' ka*fSV+kb scales the mid-zone code to a 20 ℃ basis. At fSV = 20, bd_a = -0.016 +
                 ' 1.016 = 1.0, so padc equals fPVCode. At 25 ℃ bd_a is 0.996.
                 Dim bd_a As Single = ka * m_Device_Param(dAddress).fSV + kb
@@ -445,7 +446,7 @@ Public Class frmCap_TC
                     End If
                 End If
             Case "高温"
-                m_Device_Param(dAddress).TC_HT_Tadc(Count) = m_Device_Param(dAddress).fSV
+                m_Device_Param(dAddress).TC_HT_Tadc(Count) = fTemp
                 If Not chkIgnoreBack.Checked Then
                     Select Case cmbUP_Down.Text
                         Case "上行程"

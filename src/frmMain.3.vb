@@ -91,7 +91,7 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
-        Dim fr42 As New frmSi_TC
+        Dim fr42 As New frmCap_TC
         fr42.MdiParent = Me
         fr42.Tag = DeviceList.SelectedNode.Tag
         Refresh()
@@ -99,9 +99,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
-        Dim fr43 As New frmSi_Linear
+        Dim fr43 As New frmCap_Linear
         fr43.MdiParent = Me
-        fr43.Tag = DeviceList.SelectedNode.Tag
+        fr43.Tag = "制造商"
         Refresh()
         fr43.Show()
     End Sub

@@ -26,6 +26,7 @@ Public Class frmTemp_MfrCal
         ' This call is paired with Enable_Opt in FormClosed, and the two must stay paired. Loading
         ' the form also starts the scan loop.
         frmMain.Disable_Opt()
+        CurrAddress = Me.Tag
         chkScan.Checked = True
         wkScan.RunWorkerAsync()
     End Sub
@@ -471,6 +472,7 @@ Public Class frmTemp_MfrCal
             MsgBox("采集数据不完整！", MsgBoxStyle.Exclamation, "警告")
             Exit Sub
         End If
+        Call Down_All()
     End Sub
     Private Sub Down_All()
         Dim msg As String = ""
@@ -479,11 +481,11 @@ Public Class frmTemp_MfrCal
         ' Each range is attempted even if an earlier one failed. Failures build up in one message
         ' shown at the end.
         Call Disp_Percent(1, 5)
-        If Hart_Temp_Download_Linear_Param("400Ω") = False Then
+        If Hart_Temp_Download_Linear_Param("400ohms") = False Then
             msg = "下载[400Ω]线性参数失败；" & vbCrLf
         End If
         Call Disp_Percent(2, 5)
-        If Hart_Temp_Download_Linear_Param("4000Ω") = False Then
+        If Hart_Temp_Download_Linear_Param("4000ohms") = False Then
             msg = msg & "下载[4000Ω]线性参数失败；" & vbCrLf
         End If
         Call Disp_Percent(3, 5)

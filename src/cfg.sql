@@ -1,0 +1,4 @@
+CREATE TABLE Hart (portname TEXT);
+CREATE TABLE Controls (portname TEXT);
+INSERT INTO Hart VALUES ('COM1');
+INSERT INTO Controls VALUES ('COM2');
