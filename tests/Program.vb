@@ -1,18 +1,46 @@
-' What every test starts from: the program's folder as the working folder (the driver stand-in
-' reads devices.txt and rig.txt there), the main window started as the program starts it, and message boxes answered and recorded instead of waiting for a person.
+' What every test runs on: the program's main window, started as the program starts it, on one
+' thread with a message loop of its own (Windows Forms keeps each window to the thread that made
+' it), with the program's folder as the working folder (the driver stand-in reads devices.txt and
+' rig.txt there), and message boxes answered and recorded instead of waiting for a person.
 Imports System.IO
 Imports System.Reflection
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Every test class joins this collection, whose fixture closes the program's windows once the
+''' last test has run; windows left to the finalizer crash Mono's X11 driver at exit.
+''' </summary>
+<CollectionDefinition("Program")>
+Public Class ProgramCollection
+    Implements ICollectionFixture(Of ProgramWindows)
+End Class
+
+Public Class ProgramWindows
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Program.Ui(Sub()
+                       For Each frm As Form In Application.OpenForms.Cast(Of Form).ToList()
+                           frm.Dispose()
+                       Next
+                       Application.ExitThread()
+                   End Sub)
+    End Sub
+End Class
 
 Public Module Program
     Public ReadOnly Folder As String = Path.GetDirectoryName(GetType(Program).Assembly.Location)
     Public ReadOnly Shown As New List(Of String)
     Public Answer As DialogResult = DialogResult.Yes
-    Private m_timer As Timer
+    Private m_ui As Thread
+    Private m_window As Form
 
     ''' <summary>
-    ''' The program's own main window, the default instance its modules and forms address.
+    ''' The program's own main window, the default instance its modules and forms address (one a
+    ''' thread, so only the window thread's counts).
     ''' </summary>
     Public ReadOnly Property Main As frmMain
         Get
@@ -20,17 +48,59 @@ Public Module Program
         End Get
     End Property
 
-    Public Sub Start()
-        Directory.SetCurrentDirectory(Folder)
-        PortDBSourceStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Folder & "\cfg.mdb"
-        If m_timer Is Nothing Then
-            SetRig(0, 20, 0)
-            Main.Show()
-            m_timer = New Timer With {.Interval = 20}
-            AddHandler m_timer.Tick, AddressOf AnswerMessageBoxes
-            m_timer.Start()
+    ''' <summary>
+    ''' Runs a test's body on the program's window thread and hands back what it threw.
+    ''' </summary>
+    Public Sub Ui(ByVal body As Action)
+        If m_ui Is Nothing Then
+            Dim ready As New ManualResetEvent(False)
+            m_ui = New Thread(Sub()
+                                  Directory.SetCurrentDirectory(Folder)
+                                  PortDBSourceStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Folder & "\cfg.mdb"
+                                  SetRig(0, 20, 0)
+                                  m_window = Main
+                                  Main.Show()
+                                  StartCaret()
+                                  Dim answering As New Windows.Forms.Timer With {.Interval = 20}
+                                  AddHandler answering.Tick, AddressOf AnswerMessageBoxes
+                                  answering.Start()
+                                  ready.Set()
+                                  Application.Run()
+                              End Sub)
+            m_ui.IsBackground = True
+            m_ui.SetApartmentState(ApartmentState.STA)
+            m_ui.Start()
+            ready.WaitOne()
         End If
-        Shown.Clear()
+        Dim failure As ExceptionDispatchInfo = Nothing
+        Dim finished As New ManualResetEvent(False)
+        m_window.BeginInvoke(New Action(Sub()
+                                        Try
+                                            Shown.Clear()
+                                            Answer = DialogResult.Yes
+                                            body()
+                                        Catch ex As Exception
+                                            failure = ExceptionDispatchInfo.Capture(ex)
+                                        Finally
+                                            finished.Set()
+                                        End Try
+                                    End Sub))
+        finished.WaitOne()
+        If failure IsNot Nothing Then failure.Throw()
+    End Sub
+
+    ''' <summary>
+    ''' Mono's text caret shares one timer; a text box that takes the caret before that timer
+    ''' first ran on this thread throws inside Windows Forms, so one box takes it first.
+    ''' </summary>
+    Private Sub StartCaret()
+        Using frm As New Form, box As New TextBox
+            frm.Controls.Add(box)
+            frm.Show()
+            box.Focus()
+            box.Text = "caret"
+            Pump(100)
+        End Using
     End Sub
 
     Public Sub SetRig(ByVal pressure As Single, ByVal temperature As Single, ByVal signal As Single)
@@ -61,20 +131,38 @@ Public Module Program
         Dim until As Date = Now.AddMilliseconds(milliseconds)
         While Now < until
             Application.DoEvents()
-            Threading.Thread.Sleep(10)
+            Thread.Sleep(10)
         End While
     End Sub
 
+    Public Sub WaitFor(ByVal done As Func(Of Boolean), Optional ByVal milliseconds As Integer = 10000)
+        Dim until As Date = Now.AddMilliseconds(milliseconds)
+        While Not done() AndAlso Now < until
+            Pump(20)
+        End While
+        Assert.True(done(), "timed out; shown: " & String.Join(" | ", Shown) & "; open: " &
+                    String.Join(" | ", Main.MdiChildren.SelectMany(Function(f) f.Controls.Cast(Of Control).SelectMany(Function(c) c.Controls.Cast(Of Control)).Where(Function(c) TypeOf c Is TextBox).Select(Function(c) c.Name & "=" & c.Text))))
+    End Sub
+
     ''' <summary>
-    ''' Adds the device found at addr under the tree's group node, as a search does.
+    ''' Clicks a menu item of the main window and returns the window it opened, if any.
+    ''' </summary>
+    Public Function Click(ByVal item As ToolStripItem) As Form
+        Dim before As Form() = Main.MdiChildren
+        item.PerformClick()
+        Pump(50)
+        Return Main.MdiChildren.Except(before).FirstOrDefault()
+    End Function
+
+    ''' <summary>
+    ''' Adds the device found at addr under the tree's group node, as a search does, and selects it.
     ''' </summary>
     Public Function Online(ByVal addr As Byte) As TreeNode
         Dim group As TreeNode = Main.DeviceList.Nodes(0)
-        For Each node As TreeNode In group.Nodes
-            If node.Name = addr.ToString Then Return node
-        Next
-        Main.DeviceList.SelectedNode = group
-        m_cHartComms.SearchSingleDeviceInWrkThread(addr, Main)
+        If Not group.Nodes.ContainsKey(addr.ToString) Then
+            Main.DeviceList.SelectedNode = group
+            m_cHartComms.SearchSingleDeviceInWrkThread(addr, Main)
+        End If
         Main.DeviceList.SelectedNode = group.Nodes(addr.ToString)
         Return Main.DeviceList.SelectedNode
     End Function

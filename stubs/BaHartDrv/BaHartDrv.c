@@ -88,7 +88,11 @@ void BHDrv_PutPackedASCII(const char *s, uint8_t len, uint8_t offs, uint8_t *p) 
             if (v & (0x20u >> b)) p[(bit + b) / 8] |= (uint8_t)(0x80u >> ((bit + b) % 8));
     }
 }
+/* Mono sizes a StringBuilder's buffer to its capacity, so no more characters are written than
+ * the caller's text holds: every caller pre-fills it to the length it reads, or with what it wrote. */
 void BHDrv_PickPackedASCII(char *s, uint8_t len, uint8_t offs, const uint8_t *p) {
+    size_t room = strlen(s);
+    if (len > room) len = (uint8_t)room;
     p += offs;
     for (int i = 0; i < len; i++) {
         unsigned v = 0, bit = (unsigned)i * 6;
