@@ -7,6 +7,10 @@ Public Class frmCap_Linear
     ''' This checkbox is never shown. It only carries the run flag for the wkRdADC loop.
     ''' </summary>
     Dim chkScan As New CheckBox
+    ''' <summary>
+    ''' Which readings are taken, by address, point and stroke (0 up, 1 down). A reading may be 0.
+    ''' </summary>
+    Dim Collected(15, 15, 1) As Boolean
 
     ''' <summary>
     ''' Tag "制造商" calibrates the Cmd_131_P code and "用户" the Cmd_135_P code.
@@ -92,6 +96,7 @@ Public Class frmCap_Linear
     ''' </summary>
     Private Sub Average_Distribution()
         Dim n As Byte = cmbCount.Text
+        Array.Clear(Collected, 0, Collected.Length)
         For Each item As String In ListBox1.Items
             Dim addr As Byte = item
             Dim low As Single = m_Device_Param(addr).fPV_SensLower
@@ -148,6 +153,7 @@ Public Class frmCap_Linear
         Next
         frm.ShowDialog()
         ' As in the temperature compensation, every device takes the same set points.
+        Array.Clear(Collected, 0, Collected.Length)
         For Each item As String In ListBox1.Items
             For i As Byte = 1 To frm.bPoint
                 SP(CByte(item))(i) = frm.fSp(i)
@@ -167,6 +173,7 @@ Public Class frmCap_Linear
             Exit Sub
         End If
         Dim i As Byte = cmbPoint.Text
+        Collected(ScanADCAddress, i, cmbUP_Down.SelectedIndex) = True
         If cmbUP_Down.Text = "上行程" Then
             Up(ScanADCAddress)(i) = Linear_AD(m_Device_Param(ScanADCAddress))
         Else
@@ -176,9 +183,8 @@ Public Class frmCap_Linear
     End Sub
 
     Private Sub btWrCurr_Click(sender As System.Object, e As System.EventArgs) Handles btWrCurr.Click
-        ' A zero code counts as not yet collected, as in the temperature compensation.
         For i As Byte = 1 To CByte(cmbCount.Text)
-            If Up(ScanADCAddress)(i) = 0 Or Down(ScanADCAddress)(i) = 0 Then
+            If Not (Collected(ScanADCAddress, i, 0) And Collected(ScanADCAddress, i, 1)) Then
                 MsgBox("采集数据不完整！", MsgBoxStyle.Exclamation, "警告")
                 Exit Sub
             End If

@@ -35,7 +35,7 @@ Public Class frmTemp_MfrConfig
                         Call Disp_Percent(0, 1)
                         Exit Sub
                     Else
-                        txtWireRes.Text = stRslt.fTempWireRes.ToString
+                        txtWireRes.Text = m_Device_Param(addr).fTempWireRes.ToString
                     End If
                 End If
                 'Temp use "S","R","B","K","N","E","J","T"
@@ -50,7 +50,7 @@ Public Class frmTemp_MfrConfig
                         Call Disp_Percent(0, 1)
                         Exit Sub
                     Else
-                        cmbColdEnable.Text = Get_Cold_OnOff(stRslt.bytTempColdOnOff)
+                        cmbColdEnable.Text = Get_Cold_OnOff(m_Device_Param(addr).bytTempColdOnOff)
                     End If
                 End If
                 ' Millivolt inputs have neither a wire resistance nor a cold-junction setting, so

@@ -1,6 +1,6 @@
 ' What every test runs on: the program's main window, started as the program starts it, on one
 ' thread with a message loop of its own (Windows Forms keeps each window to the thread that made
-' it), with the program's folder as the working folder (the driver stand-in reads devices.txt and
+' it), run from the program's folder as its start folder and working folder (the driver stand-in reads devices.txt and
 ' rig.txt there), and message boxes answered and recorded instead of waiting for a person.
 Imports System.IO
 Imports System.Reflection
@@ -56,7 +56,6 @@ Public Module Program
             Dim ready As New ManualResetEvent(False)
             m_ui = New Thread(Sub()
                                   Directory.SetCurrentDirectory(Folder)
-                                  PortDBSourceStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & Folder & "\cfg.mdb"
                                   SetRig(0, 20, 0)
                                   m_window = Main
                                   Main.Show()
