@@ -12,6 +12,9 @@ Public Class frmTemp_MfrCal
     Private Sub frmTempMfrCal_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         frmMain.Enable_Opt()
     End Sub
+    Private Sub frmTempMfrCal_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        chkScan.Checked = False
+    End Sub
     Private Sub Disable_Operation()
         GroupBox1.Enabled = False
         GroupBox2.Enabled = False

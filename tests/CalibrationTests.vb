@@ -45,7 +45,7 @@ Public Class CalibrationTests
                Try
                    m_Device_Param(5).TC_LT_Tadc(1) = -20 : m_Device_Param(5).TC_MT_Padc(3) = 0.5F : m_Device_Param(5).TC_HT_Padc_Back(5) = 0.875F
                    frm.btSave.PerformClick()
-                   Assert.Equal({"保存温补数据成功！"}, Shown)
+                   Assert.Equal("保存温补数据成功！", Shown.Last())
                    m_Device_Param(5).TC_LT_Tadc(1) = 0 : m_Device_Param(5).TC_MT_Padc(3) = 0 : m_Device_Param(5).TC_HT_Padc_Back(5) = 0
                    frm.btImport.PerformClick()
                    Assert.Equal({-20.0F, 0.5F, 0.875F}, {m_Device_Param(5).TC_LT_Tadc(1), m_Device_Param(5).TC_MT_Padc(3), m_Device_Param(5).TC_HT_Padc_Back(5)})

@@ -56,6 +56,9 @@ Public Module Program
             Dim ready As New ManualResetEvent(False)
             m_ui = New Thread(Sub()
                                   Directory.SetCurrentDirectory(Folder)
+                                  ' Mono's text boxes now and then throw while a window is shown; unhandled,
+                                  ' that would close every window. It is noted and the window goes on.
+                                  AddHandler Application.ThreadException, Sub(sender, e) Console.WriteLine("Windows Forms: " & e.Exception.ToString())
                                   SetRig(0, 20, 0)
                                   m_window = Main
                                   Main.Show()
@@ -81,6 +84,11 @@ Public Module Program
                                         Catch ex As Exception
                                             failure = ExceptionDispatchInfo.Capture(ex)
                                         Finally
+                                            ' Each test starts with no window of the last one open.
+                                            For Each frm As Form In Main.MdiChildren
+                                                frm.Close()
+                                            Next
+                                            Pump(50)
                                             finished.Set()
                                         End Try
                                     End Sub))

@@ -88,12 +88,7 @@ void BHDrv_PutPackedASCII(const char *s, uint8_t len, uint8_t offs, uint8_t *p) 
             if (v & (0x20u >> b)) p[(bit + b) / 8] |= (uint8_t)(0x80u >> ((bit + b) % 8));
     }
 }
-/* Mono sizes a StringBuilder's buffer to its capacity, so no more characters are written than
- * the caller's text holds: every caller pre-fills it to the length it reads, or with what it wrote. */
-void BHDrv_PickPackedASCII(char *s, uint8_t len, uint8_t offs, const uint8_t *p) {
-    size_t room = strlen(s);
-    if (len > room) len = (uint8_t)room;
-    p += offs;
+static void unpack_ascii(char *s, int len, const uint8_t *p) {
     for (int i = 0; i < len; i++) {
         unsigned v = 0, bit = (unsigned)i * 6;
         for (int b = 0; b < 6; b++)
@@ -101,6 +96,12 @@ void BHDrv_PickPackedASCII(char *s, uint8_t len, uint8_t offs, const uint8_t *p)
         s[i] = (char)(v < 0x20 ? v | 0x40 : v);
     }
     s[len] = 0;
+}
+/* Mono sizes a StringBuilder's buffer to its capacity, so no more characters are written than
+ * the caller's text holds: every caller pre-fills it to the length it reads, or with what it wrote. */
+void BHDrv_PickPackedASCII(char *s, uint8_t len, uint8_t offs, const uint8_t *p) {
+    size_t room = strlen(s);
+    unpack_ascii(s, len < room ? len : (int)room, p + offs);
 }
 
 /* ---- the licence check accepts no key, ever, and changes nothing ---- */
@@ -222,11 +223,11 @@ static int run_command(device_t *d, uint8_t cmd, const uint8_t *in, int len, uin
         PUTF(0, r.current); out[4] = d->eeprom[E_UNIT]; PUTF(5, r.pv); out[9] = 32; PUTF(10, r.temp);
         return 14;
     case 6: if (len < 1) break; d->poll = in[0]; out[0] = in[0]; return 1;
-    case 17: if (len < 24) break; BHDrv_PickPackedASCII(d->msg, 32, 0, in); /* fall through */
+    case 17: if (len < 24) break; unpack_ascii(d->msg, 32, in); /* fall through */
     case 12: BHDrv_PutPackedASCII(d->msg, 32, 0, out); return 24;
     case 18:
         if (len < 21) break;
-        BHDrv_PickPackedASCII(d->tag, 8, 0, in); BHDrv_PickPackedASCII(d->desc, 16, 6, in);
+        unpack_ascii(d->tag, 8, in); unpack_ascii(d->desc, 16, in + 6);
         d->day = in[18]; d->month = in[19]; d->year = in[20]; /* fall through */
     case 13:
         BHDrv_PutPackedASCII(d->tag, 8, 0, out); BHDrv_PutPackedASCII(d->desc, 16, 6, out);
