@@ -58,7 +58,7 @@ Public Class frmLinear_ResetSP
             Next
 
             ' Hidden, not closed, so the caller can still read fSp.
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "警告")

@@ -27,7 +27,7 @@ Public Class frmTC_ResetSP
             sp(4) = Single.Parse(txtStandP4.Text)
             sp(5) = Single.Parse(txtStandP5.Text)
             ' Hiding rather than closing keeps the form, so the caller can still read sp.
-            Me.Hide()
+            Me.DialogResult = DialogResult.OK
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "警告")
         End Try
