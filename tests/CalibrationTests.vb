@@ -118,6 +118,28 @@ Public Class CalibrationTests
     End Sub
 
     <Fact>
+    Public Sub SetPointDialogChangesTheSetPointsOfEveryListedDevice()
+        Ui(Sub()
+               Online(1)
+               Online(5)
+               Dim frm As frmCap_Linear = Program.Click(Main.线性补偿ToolStripMenuItem)
+               Dim typing As New Timer With {.Interval = 50}
+               AddHandler typing.Tick, Sub()
+                                           For Each dialog As frmLinear_ResetSP In Application.OpenForms.OfType(Of frmLinear_ResetSP)().ToList()
+                                               typing.Stop()
+                                               dialog.txt1.Text = "10"
+                                               dialog.btOK.PerformClick()
+                                           Next
+                                       End Sub
+               typing.Start()
+               frm.btResetSP.PerformClick()
+               Assert.Equal({10.0F, 10.0F}, {m_Device_Param(5).Mfr_Lin_SP(1), m_Device_Param(1).Mfr_Lin_SP(1)})
+               Assert.Equal("10", frm.Dgv1.Rows(0).Cells(1).Value)
+               frm.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub UserRangeCalibrationWritesTheFitAndTheRange()
         Ui(Sub()
                Dim frm As frmCap_Linear = Open(5, Main.用户量程校准ToolStripMenuItem1)
