@@ -1013,6 +1013,8 @@ Public Class CCom
                 Return 1
             Case "Cu50"
                 Return 2
+            Case "Cu100"
+                Return 3
             Case "S"
                 Return 4
             Case "R"
@@ -1044,9 +1046,6 @@ Public Class CCom
         End Select
     End Function
 
-    ''' <summary>
-    ''' Code 3 has no name and yields "". Get_Temp_SensorType_Code has no entry for 3 either.
-    ''' </summary>
     Public Function Get_Temp_SensorType(ByVal strSensorCode As Byte) As String
         Select Case strSensorCode
             Case 0
@@ -1055,6 +1054,8 @@ Public Class CCom
                 Return "Pt1000"
             Case 2
                 Return "Cu50"
+            Case 3
+                Return "Cu100"
             Case 4
                 Return "S"
             Case 5

@@ -596,7 +596,7 @@ Partial Class frmCap_TC
         DataGridViewCellStyle10.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle10.ForeColor = System.Drawing.Color.Maroon
         Me.Column8.DefaultCellStyle = DataGridViewCellStyle10
-        Me.Column8.HeaderText = "常温-下行程"
+        Me.Column8.HeaderText = "高温-下行程"
         Me.Column8.Name = "Column8"
         Me.Column8.ReadOnly = True
         Me.Column8.Width = 90

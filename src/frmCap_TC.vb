@@ -647,7 +647,7 @@ Public Class frmCap_TC
             End If
         Next
         If strError = "" Then
-            MsgBox("现在全部温补参数成功！", MsgBoxStyle.Information, "提示")
+            MsgBox("下载全部温补参数成功！", MsgBoxStyle.Information, "提示")
         Else
             MsgBox(strError, MsgBoxStyle.Exclamation, "警告")
         End If

@@ -51,7 +51,7 @@ Partial Class frmSet_ShtAddress
         Me.Label2.Name = "Label2"
         Me.Label2.Size = New System.Drawing.Size(65, 12)
         Me.Label2.TabIndex = 9
-        Me.Label2.Text = "目标地址："
+        Me.Label2.Text = "当前地址："
         '
         'Label1
         '
@@ -60,7 +60,7 @@ Partial Class frmSet_ShtAddress
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(65, 12)
         Me.Label1.TabIndex = 8
-        Me.Label1.Text = "当前地址："
+        Me.Label1.Text = "目标地址："
         '
         'lbCurrAddr
         '

@@ -483,22 +483,27 @@ Public Class frmTemp_MfrCal
 
         ' Each range is attempted even if an earlier one failed. Failures build up in one message
         ' shown at the end.
+        cbType.Text = "400ohms"
         Call Disp_Percent(1, 5)
         If Hart_Temp_Download_Linear_Param("400ohms") = False Then
             msg = "下载[400Ω]线性参数失败；" & vbCrLf
         End If
+        cbType.Text = "4000ohms"
         Call Disp_Percent(2, 5)
         If Hart_Temp_Download_Linear_Param("4000ohms") = False Then
             msg = msg & "下载[4000Ω]线性参数失败；" & vbCrLf
         End If
+        cbType.Text = "80mV"
         Call Disp_Percent(3, 5)
         If Hart_Temp_Download_Linear_Param("80mV") = False Then
             msg = msg & "下载[80mV]线性参数失败；" & vbCrLf
         End If
+        cbType.Text = "800mV"
         Call Disp_Percent(4, 5)
         If Hart_Temp_Download_Linear_Param("800mV") = False Then
             msg = msg & "下载[800mV]线性参数失败；" & vbCrLf
         End If
+        cbType.Text = "冷端"
         Call Disp_Percent(5, 5)
         If Hart_Temp_Download_Linear_Param("冷端") = False Then
             msg = msg & "下载[冷端]线性参数失败！" & vbCrLf

@@ -166,9 +166,9 @@ Public Class CalibrationTests
         Ui(Sub()
                Dim frm As frmTemp_MfrConfig = Open(3, Main.温ToolStripMenuItem)
                Try
-                   frm.cmbSensorType.Text = "Pt1000" : frm.txtWireRes.Text = "1.5" : frm.btSet.PerformClick()
+                   frm.cmbSensorType.Text = "Cu100" : frm.txtWireRes.Text = "1.5" : frm.btSet.PerformClick()
                    frm.btRead.PerformClick()
-                   Assert.Equal({"Pt1000", "1.5"}, {frm.cmbSensorType.Text, frm.txtWireRes.Text})
+                   Assert.Equal({"Cu100", "1.5"}, {m_Device_Param(3).strTemp_Type, frm.txtWireRes.Text})
                    frm.cmbSensorType.Text = "K" : frm.cmbColdEnable.Text = "开启" : frm.btSet.PerformClick()
                    frm.btRead.PerformClick()
                    Assert.Equal({"K", "开启"}, {frm.cmbSensorType.Text, frm.cmbColdEnable.Text})
@@ -210,6 +210,13 @@ Public Class CalibrationTests
                    Next
                    frm.btWrA.PerformClick()
                    Assert.Contains("下载全部参数成功！", Shown)
+                   ' Each range reads through the fit of its own row: the same codes stand for 250 Ω and 2500 Ω.
+                   frm.cbType.Text = "400ohms"
+                   Assert.True(m_cHartComms.Cmd_3(3))
+                   Assert.Equal(250.0, m_Device_Param(3).fPV, 0)
+                   frm.cbType.Text = "4000ohms"
+                   Assert.True(m_cHartComms.Cmd_3(3))
+                   Assert.Equal(2500.0, m_Device_Param(3).fPV, 0)
                Finally
                    frm.Close()
                    SetRig(0, 20, 0)
