@@ -7,12 +7,16 @@
  * and answers the command numbers CCom sends, with the reply layouts CCom's comments give.
  * Measurements follow rig.txt in the working folder: "pressure=" (kPa, written by the controller
  * stand-in), "temperature=" (deg C) and "signal=" (the temperature device's input, ohm or mV).
+ * Each transaction (ConnectByAddr, DoCommand) takes LINE_MS, about what one takes on the line at
+ * 1200 baud, whether a device answers or not, so that the windows that poll in a loop run at the
+ * pace they have with the modem. It is waited outside the lock.
  */
 #include <math.h>
 #include <pthread.h>
 #include <stdint.h>
 #include <stdio.h>
 #include <string.h>
+#include <time.h>
 
 typedef struct {
     uint32_t uiBaudrate;
@@ -35,7 +39,7 @@ typedef struct {
     uint8_t abyUniqueID[5];
 } T_strConnection;
 
-enum { SRV_NO_DEV_RESP = 1, SRV_SUCCESSFUL = 5, MAX_DEV = 16, MAX_SRV = 64 };
+enum { SRV_NO_DEV_RESP = 1, SRV_SUCCESSFUL = 5, MAX_DEV = 16, MAX_SRV = 64, LINE_MS = 50 };
 enum { E_DAMP = 0, E_DENSITY = 4, E_ZERO = 8, E_SPAN = 12, E_ZERO_OFFSET = 16, E_SN = 20, E_USER_FLAG = 73,
        E_MFR_COEFF = 76, E_USER_COEFF = 136, E_SENSOR_LOW = 197, E_SENSOR_HIGH = 201, E_UNIT = 205,
        E_POINT = 206, E_GAIN = 207, E_WP = 224 };
@@ -323,6 +327,11 @@ void BHDrv_CloseChannel(int h) { (void)h; }
 void BHDrv_GetConfiguration(int h, T_strConfiguration *c) { (void)h; *c = config; }
 void BHDrv_SetConfiguration(int h, const T_strConfiguration *c) { (void)h; config = *c; }
 
+static void line_time(void) {
+    struct timespec t = {0, LINE_MS * 1000000L};
+    nanosleep(&t, NULL);
+}
+
 static device_t *find_device(int by_uid, uint8_t poll, const uint8_t *uid) {
     for (int i = 0; i < device_count; i++)
         if (by_uid ? memcmp(devices[i].uid, uid, 5) == 0 : devices[i].poll == poll) return &devices[i];
@@ -339,6 +348,7 @@ static int new_service(void) {
 int BHDrv_ConnectByAddr(int h, uint8_t addr, uint8_t qos, uint8_t retries) {
     (void)qos; (void)retries;
     if (h < 0) return -1;
+    line_time();
     pthread_mutex_lock(&lock);
     int s = new_service();
     T_strConnection *c = &services[s].conn;
@@ -363,6 +373,7 @@ void BHDrv_FetchConnection(int s, T_strConnection *c) {
 /* Blocking: the reply is ready when this returns, found by the unique ID passed. */
 uint32_t BHDrv_DoCommand(int h, uint8_t cmd, uint8_t qos, const uint8_t *data, uint8_t len, uint32_t key, const uint8_t *uid) {
     (void)h; (void)qos;
+    line_time();
     pthread_mutex_lock(&lock);
     int s = new_service();
     T_strConfirmation *c = &services[s].conf;
