@@ -146,8 +146,9 @@ Public Class frmPPC4EX
             Else
                 txt_AutoSpan.Text = tmp(0)
                 ' The third field's letter is mapped to an index that follows the item order in
-                ' cmb_AutoSpan_Unit (表压, 绝压, 负压), so reordering the items breaks this.
-                Select Case tmp(2)
+                ' cmb_AutoSpan_Unit (表压, 绝压, 负压), so reordering the items breaks this. It is
+                ' the last field, so the line end is trimmed off.
+                Select Case tmp(2).ToString.Trim
                     Case "G" '表压
                         cmb_AutoSpan_Unit.SelectedIndex = 0
                     Case "A" '绝压
@@ -174,7 +175,7 @@ Public Class frmPPC4EX
         Dim getInfo As String
         Dim tmp
         ' For example, 200 with mode G sends "ARANGE=200,kPa,G" followed by CR LF.
-        cmdStr = "ARANGE=" & Range.ToString & ",kPa," & pMode & vbCrLf
+        cmdStr = "ARANGE=" & Range.ToString(Globalization.CultureInfo.InvariantCulture) & ",kPa," & pMode & vbCrLf
         Try
             '清发送接收缓冲
             conCom.DiscardInBuffer()
@@ -182,6 +183,7 @@ Public Class frmPPC4EX
             conCom.Write(cmdStr)
             '等待串口有反馈
             If CommRcvWait(2500) = False Then
+                Opt_Enable()
                 Exit Sub
             End If
 
@@ -229,7 +231,7 @@ Public Class frmPPC4EX
         Dim tmp
 
         ' For example, 150.5 sends "PS=150.5" followed by CR LF.
-        cmdStr = "PS=" & press.ToString & vbCrLf
+        cmdStr = "PS=" & press.ToString(Globalization.CultureInfo.InvariantCulture) & vbCrLf
         Try
             '设置时候，将目标点的压力设置在蓝色窗口，实时值窗口不变。
             lbPPC4E_Set.Text = press.ToString("0.0#####")
@@ -380,8 +382,12 @@ Public Class frmPPC4EX
     End Sub
 
     Private Sub frmPPC4EX_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Clearing the flag here keeps a new cycle from starting while the form closes.
+        ' Clearing the flag here keeps a new cycle from starting while the form closes. The port
+        ' is closed as the quit button does, so the form can open it again.
         chkScan.Checked = False
+        If conCom.IsOpen Then
+            conCom.Close()
+        End If
 
     End Sub
 

@@ -87,7 +87,7 @@ Public Class frmRuska
     Sub Ruska_Set_Press(ByVal unit As String, ByVal press As Single) '设压，是否为测量模式
         Dim strCom As String
         Me.Enabled = False
-        strCom = "UNIT " & unit & ";:PRES " & press.ToString & ";TOL 0.001;:OUTP:MODE CONTROL" & vbLf
+        strCom = "UNIT " & unit & ";:PRES " & press.ToString(Globalization.CultureInfo.InvariantCulture) & ";TOL 0.001;:OUTP:MODE CONTROL" & vbLf
         lbSet.Text = press.ToString("0.0000")
         txtSet.Text = ""
         conCom.Write(strCom)
@@ -103,8 +103,12 @@ Public Class frmRuska
         PressControls.c7250xi = False
     End Sub
     Private Sub frmRuska_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' Unchecking stops RunWorkerCompleted from starting another cycle.
+        ' Unchecking stops RunWorkerCompleted from starting another cycle. The port is closed as
+        ' the Quit button does, so the form can open it again.
         chkScan.Checked = False 'cause scan thread to exit
+        If conCom.IsOpen Then
+            conCom.Close()
+        End If
     End Sub
 
     Private Sub frmRuska_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -359,7 +363,8 @@ Public Class frmRuska
                         End If
                     End If
             End Select
-            Select Case strSet(3)
+            ' The last field still carries the line end.
+            Select Case strSet(3).ToString.Trim
                 Case "ABSOLUTE"
                     lbSens_Mode.Text = "绝压"
 
@@ -375,7 +380,7 @@ Public Class frmRuska
     Sub Ruska_Press_Set(ByVal press As Single)
         Dim strCom As String, strRcv As String, strSet
         ' The set point is always sent in kPa, whatever unit the controller last reported.
-        strCom = "UNIT kPa;:PRES " & press.ToString & ";TOL 0.001;:OUTP:MODE CONTROL" & vbLf
+        strCom = "UNIT kPa;:PRES " & press.ToString(Globalization.CultureInfo.InvariantCulture) & ";TOL 0.001;:OUTP:MODE CONTROL" & vbLf
 
         Try
             Opt_Disable()

@@ -9,6 +9,8 @@ Public Class ControllerTests
         Dim exe As String = Path.GetFullPath(Path.Combine(Folder, "../../../../stubs/Controller/bin/Release/net48/Controller.exe"))
         Dim info As New ProcessStartInfo("socat", "PTY,link=COM2,raw,echo=0 EXEC:""mono " & exe & """") With {.WorkingDirectory = Folder, .UseShellExecute = False}
         info.EnvironmentVariables.Remove("LD_PRELOAD")
+        ' The link a killed controller left behind would count as there.
+        File.Delete(Path.Combine(Folder, "COM2"))
         Dim controller As Process = Process.Start(info)
         WaitFor(Function() File.Exists(Path.Combine(Folder, "COM2")))
         Return controller
@@ -47,19 +49,27 @@ Public Class ControllerTests
     Public Sub Controller7250xiShowsPressureUnitModeAndStabilitySetsAndVents()
         Ui(Sub()
                Dim controller As Process = StartController()
+               ' The controller is set to absolute.
+               Using port As New IO.Ports.SerialPort("COM2", 9600) With {.ReadTimeout = 3000}
+                   port.Open()
+                   port.Write("ARANGE=200,kPa,A" & vbCrLf)
+                   port.ReadLine()
+               End Using
                Dim frm As frmRuska = Program.Click(Main.RusskaToolStripMenuItem)
                Try
                    WaitFor(Function() frm.lbPress.Text = "0.0000" AndAlso frm.lbCon_Mode.Text = "测量")
-                   Assert.Equal({"kPa", "表压"}, {frm.lbUnit.Text, frm.lbSens_Mode.Text})
+                   Assert.Equal({"kPa", "绝压"}, {frm.lbUnit.Text, frm.lbSens_Mode.Text})
                    frm.txtSet.Text = "25" : frm.btOK.PerformClick()
                    WaitFor(Function() frm.lbPress.Text = "25.0000" AndAlso frm.lbCon_Mode.Text = "控制" AndAlso frm.lbStable.Visible)
                    Assert.Equal("pressure=25", RigPressure())
                    frm.btVent.PerformClick()
                    WaitFor(Function() frm.lbCon_Mode.Text = "排放" AndAlso frm.lbPress.Text = "0.0000")
                Finally
-                   frm.btQuit.PerformClick()
+                   frm.Close()
                    controller.Kill()
                End Try
+               ' Closed by its window button, the window lets go of the port as 关闭 does.
+               Assert.False(CType(Member(frm, "conCom"), IO.Ports.SerialPort).IsOpen)
            End Sub)
     End Sub
 
@@ -83,6 +93,9 @@ Public Class ControllerTests
         Ui(Sub()
                Dim controller As Process = StartController()
                Dim ppc As frmPPC4EX = Program.Click(Main.FlukeToolStripMenuItem)
+               ' The window's first cycle reads the auto range; a run started before it has ended
+               ' loses its set point to that cycle.
+               WaitFor(Function() ppc.txt_AutoSpan.Text = "200" AndAlso PressControls.Opt_Code = 0)
                Main.DeviceList.Nodes(0).Nodes.Clear()
                Online(5)
                Dim frm As frmCap_TC = Program.Click(Main.温度补偿ToolStripMenuItem1)
@@ -98,10 +111,11 @@ Public Class ControllerTests
                    frm.btAuto.PerformClick()
                Finally
                    frm.Close()
-                   ppc.btQuit.PerformClick()
+                   ppc.Close()
                    controller.Kill()
                    SetRig(0, 20, 0)
                End Try
+               Assert.False(CType(Member(ppc, "conCom"), IO.Ports.SerialPort).IsOpen)
            End Sub)
     End Sub
 End Class

@@ -132,6 +132,15 @@ Public Module Program
     End Function
 
     ''' <summary>
+    ''' Reads a form's own non-public member by name: a designer's worker, a port, a combo box.
+    ''' </summary>
+    Public Function Member(ByVal target As Object, ByVal name As String) As Object
+        Dim flags As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim prop As PropertyInfo = target.GetType().GetProperty(name, flags)
+        Return If(prop IsNot Nothing, prop.GetValue(target), target.GetType().GetField(name, flags).GetValue(target))
+    End Function
+
+    ''' <summary>
     ''' Lets queued worker results and timers run, as the program's message loop does.
     ''' </summary>
     Public Sub Pump(ByVal milliseconds As Integer)

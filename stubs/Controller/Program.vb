@@ -18,8 +18,8 @@ Module Program
         Dim line As String = Console.In.ReadLine()
         While line IsNot Nothing
             Dim reply As String = Answer(line.Trim())
-            ' No line end: the controller windows read a reply whole and split it into fields.
-            Console.Out.Write(reply)
+            ' Each reply is one line, ending in CR LF as the controllers' replies do.
+            Console.Out.Write(reply & vbCrLf)
             Console.Out.Flush()
             line = Console.In.ReadLine()
         End While
@@ -59,7 +59,8 @@ Module Program
                 Case cmd = "OUTP:MODE?"
                     replies.Add(m_mode)
                 Case cmd = "STAT?"
-                    replies.Add("GAUGE")
+                    ' Gauge or absolute, as the auto range's last field (G or A) sets it.
+                    replies.Add(If(m_range.EndsWith("A"), "ABSOLUTE", "GAUGE"))
                 Case cmd = "OUTP:MODE VENT"
                     m_mode = "VENT"
                 Case cmd = "OUTP:MODE CONTROL"
