@@ -453,7 +453,7 @@ Public Class CCom
                 m_Device_Param(shtAddr).strDev_Long_Address = m_Device_Connection(shtAddr).abyUniqueID(0).ToString("X2") & " " & m_Device_Connection(shtAddr).abyUniqueID(1).ToString("X2") & " " & m_Device_Connection(shtAddr).abyUniqueID(2).ToString("X2") & " " & m_Device_Connection(shtAddr).abyUniqueID(3).ToString("X2") & " " & m_Device_Connection(shtAddr).abyUniqueID(4).ToString("X2")
             End If
         End If
-        Return True
+        Return (m_iComPortStatus = COM_CONNECTED)
 
     End Function
 
@@ -548,7 +548,7 @@ Public Class CCom
 
     '【CMD15】读传感器设置
     Public Function Cmd_15(ByVal shtAddr As Byte) As Boolean
-        If HandleCommand(shtAddr, 15, m_abyData, 0, 17) = True Then
+        If HandleCommand(shtAddr, 15, m_abyData, 0, 18) = True Then
             ' Reply fields by offset: 0 alarm, 1 transfer function, 2 unit, 3/7/11 upper range,
             ' lower range and damping floats, 15 write protection, 16 manufacturer ID, 17 analog
             ' channel flag. Codes outside the known values show as "Undefined".
@@ -1265,8 +1265,8 @@ Public Class CCom
             If (Me.Cmd_0(shtAddr) = False) Then
                 Return False
             End If
-            ' Status is checked again because Cmd_0 returning True does not by itself mean
-            ' COM_CONNECTED was reached. If it was not reached, the result is False.
+            ' Cmd_0 returns True only once COM_CONNECTED is reached; the status is checked again
+            ' all the same.
             If (m_iComPortStatus = COM_CONNECTED) Then
                 hService = HartDLL.BHDrv_DoCommand(m_hDrv, byCmd, 1, m_abyData(0), byReqLen, 0, m_Device_Connection(shtAddr).abyUniqueID(0))
                 If (hService <> -1) Then

@@ -593,7 +593,7 @@ Public Class HartDLL 'esta clase tiene todas las funciones DllImport de tipo Har
     ' -----------------------------------------------------------------------------
 
     <DllImport("BaHartDrv71.dll", CharSet:=CharSet.Ansi)> _
-    Public Shared Function BHDrv_ConnectByTagName(ByVal hChannel As Integer, ByRef byTagName As Byte(), ByVal byQOS As Byte, _
+    Public Shared Function BHDrv_ConnectByTagName(ByVal hChannel As Integer, ByVal byTagName As Byte(), ByVal byQOS As Byte, _
                                                   ByVal byNumRetries As Byte) As Integer
 
 
@@ -613,7 +613,7 @@ Public Class HartDLL 'esta clase tiene todas las funciones DllImport de tipo Har
     '            2= two retires)
     ' -----------------------------------------------------------------------------
     <DllImport("BaHartDrv71.dll", CharSet:=CharSet.Ansi)> _
-    Public Shared Function BHDrv_ConnectByUniqueID(ByVal hChannel As Integer, ByRef byUniqueID As Byte(), ByVal byQOS As Byte, _
+    Public Shared Function BHDrv_ConnectByUniqueID(ByVal hChannel As Integer, ByVal byUniqueID As Byte(), ByVal byQOS As Byte, _
                                                    ByVal byNumRetries As Byte) As Integer
 
 
@@ -804,7 +804,7 @@ Public Class HartDLL 'esta clase tiene todas las funciones DllImport de tipo Har
     ' -----------------------------------------------------------------------------
 
 
-    <DllImport("BaHartDrv70.dll", CharSet:=CharSet.Ansi)> _
+    <DllImport("BaHartDrv71.dll", CharSet:=CharSet.Ansi)> _
     Public Shared Sub BHDrv_PutString(ByVal sb As Text.StringBuilder, ByVal byLen As Byte, ByVal byOffs As Byte, ByRef pbyData As Byte)
 
     End Sub

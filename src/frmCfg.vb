@@ -18,6 +18,7 @@ Public Class frmCfg
             txtScanPV.Text = ""
             cbScanPVUnit.Text = ""
             txtScanSV.Text = ""
+            cbScanSVUnit.Text = ""
             txtScanCurrent.Text = ""
             txtScanPercent.Text = ""
         End If
@@ -86,11 +87,14 @@ Public Class frmCfg
         Dim bLoopFlag As Boolean = True
 
         ' Clearing the flag stops wrkScan_RunWorkerCompleted from restarting the scan after this
-        ' form closes.
+        ' form closes. The pass under way is waited for; DoEvents lets its Invoke and its
+        ' completion run here.
         bCheck.Checked = False
         Do While bLoopFlag = True
             bLoopFlag = False
             If wrkScan.IsBusy Then
+                bLoopFlag = True
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(20)
             End If
         Loop
@@ -223,8 +227,7 @@ Public Class frmCfg
         ' runs only if the earlier one succeeded, and the first failure is the only one reported.
         Disp_Percent(1, 3)
         ' Single.Parse throws on text that is not a number in the current culture. The exception
-        ' surfaces through Invoke and is dropped in wrkWriteCfg_DoWork, so nothing is written and
-        ' no message is shown.
+        ' surfaces through Invoke and is shown by wrkWriteCfg_DoWork, so nothing is written.
         If (m_cHartComms.Cmd_35(addr, cbCfgPVUnit.Text, Single.Parse(txtZero.Text), Single.Parse(txtSpan.Text)) = True) Then
             ' After each successful write, the fields are refilled from m_Device_Param.
             cbScanPVUnit.Text = m_Device_Param(addr).strPV_Unit
@@ -254,6 +257,7 @@ Public Class frmCfg
                                             Write_Cfg(CurrAddress)
                                         End Sub))
         Catch ex As Exception
+            MsgBox(ex.GetBaseException().Message, MsgBoxStyle.Exclamation, "警告")
         End Try
     End Sub
 
@@ -276,7 +280,7 @@ Public Class frmCfg
             Exit Sub
         End If
 
-        If cbFunction.Text Is Nothing Then
+        If cbFunction.Text = "" Then
             MsgBox("请选择传递函数！", MsgBoxStyle.Exclamation, "警告")
             cbFunction.Focus()
             Exit Sub

@@ -78,7 +78,8 @@ Public Class frmInfo
                         txtManufacturer.Text = m_Device_Param(addr).bytMfr_ID.ToString("X2")
 
                         txtDeviceType.Text = m_Device_Connection(addr).byDevId.ToString("X2")
-                        txtDeviceID.Text = m_Device_Connection(addr).byDevId.ToString("X2")
+                        ' The device ID is the last three bytes of the unique ID.
+                        txtDeviceID.Text = m_Device_Connection(addr).abyUniqueID(2).ToString("X2") & m_Device_Connection(addr).abyUniqueID(3).ToString("X2") & m_Device_Connection(addr).abyUniqueID(4).ToString("X2")
                         txtLongAddress.Text = m_Device_Param(addr).strDev_Long_Address
 
                         txtCommonCmdDocRev.Text = m_Device_Connection(addr).byCmdRevNum.ToString
@@ -97,11 +98,14 @@ Public Class frmInfo
     Private Sub bgwReadInfo_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwReadInfo.DoWork
         Try
             ' Same hand-off as the write worker: Read_Info runs on the UI thread, and its own
-            ' errors stop at the inner Try.
+            ' errors stop at the inner Try, which shows them and gives the form back.
             Invoke(Sub()
                        Try
                            Read_Info(CurrAddress)
                        Catch ex As Exception
+                           MsgBox(ex.Message, MsgBoxStyle.Exclamation, "异常")
+                           Cursor = Cursors.Default
+                           En_Opt()
                        End Try
                    End Sub)
         Catch ex As Exception
@@ -140,6 +144,11 @@ Public Class frmInfo
         If txtDay.Text = "" Then
             MsgBox("日期不得为空！", MsgBoxStyle.Exclamation, "提示")
             txtDay.Focus()
+            Exit Sub
+        End If
+        If txtAssemblyNumber.Text = "" Then
+            MsgBox("装配号不得为空！", MsgBoxStyle.Exclamation, "提示")
+            txtAssemblyNumber.Focus()
             Exit Sub
         End If
         Dim strMessage As String        '消息
@@ -196,12 +205,15 @@ Public Class frmInfo
     Private Sub bgwWriteInfo_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles bgwWriteInfo.DoWork
         Try
             ' The worker only hands off: Invoke runs Write_Info on the UI thread, so the window
-            ' waits while the device is written. Errors inside Write_Info are caught by the inner
-            ' Try, and the outer message box only shows failures of Invoke itself.
+            ' waits while the device is written. Errors inside Write_Info are shown by the inner
+            ' Try, which gives the form back, and the outer message box only shows failures of
+            ' Invoke itself.
             Invoke(Sub()
                        Try
                            Write_Info(CurrAddress)
                        Catch ex As Exception
+                           MsgBox(ex.Message, MsgBoxStyle.Exclamation, "异常")
+                           En_Opt()
                        End Try
                    End Sub)
         Catch ex As Exception

@@ -102,7 +102,7 @@ Public Class frmLoopCal
                 Exit Sub
             End If
             ' The group is disabled while the command runs and re-enabled on every path, including
-            ' a parse exception, which is caught here without any message.
+            ' a parse exception, whose message is shown.
             GroupBox1.Enabled = False
             Select Case txtTheor.Text
                 Case "4mA"
@@ -137,18 +137,19 @@ Public Class frmLoopCal
             End Select
             GroupBox1.Enabled = True
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "警告")
             GroupBox1.Enabled = True
         End Try
     End Sub
 
     Private Sub btStopCal_Click(sender As Object, e As EventArgs) Handles btStopCal.Click
-        Me.ControlBox = True
         ' Sending 0 leaves fixed-current mode. If this fails, the controls stay in calibration
-        ' state so the user can try again.
+        ' state, close box hidden, so the user can try again.
         If Not (m_cHartComms.Cmd_40(CurrentAddress, 0)) Then
             MsgBox("退出固定电流模式失败!", MsgBoxStyle.Exclamation, "警告")
             Exit Sub
         End If
+        Me.ControlBox = True
         btStartCal.Enabled = True
         btSendCalData.Enabled = False
         btStopCal.Enabled = False
@@ -216,13 +217,13 @@ Public Class frmLoopCal
     End Sub
 
     Private Sub btStopChk_Click(sender As Object, e As EventArgs) Handles btStopChk.Click
-        Me.ControlBox = True
         ' As in calibration, sending 0 releases the fixed current, and a failure leaves test mode
         ' active.
         If Not (m_cHartComms.Cmd_40(CurrentAddress, 0)) Then
             MsgBox("退出固定回路电流失败!", MsgBoxStyle.Exclamation, "警告")
             Exit Sub
         End If
+        Me.ControlBox = True
         txtCheck.Text = ""
         btStartChk.Enabled = True
         btSendChkData.Enabled = False

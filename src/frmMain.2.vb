@@ -170,14 +170,19 @@ Partial Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Polls both background workers at 20 ms intervals before the port is shut down.
+    ''' Polls both background workers at 20 ms intervals before the port is shut down. An online
+    ''' search is stopped after its current address, as 停止通讯 does; DoEvents lets the workers'
+    ''' Invoke calls and completions run meanwhile.
     ''' </summary>
     Private Sub ShutDownAllActivities()
         Dim bWrkActive As Boolean
         bWrkActive = True
+        Cycle_Search_Count = 16
         While bWrkActive = True
             bWrkActive = False
             If wrkSearchSingle.IsBusy Or bgwCycle.IsBusy Then
+                bWrkActive = True
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(20) 'Sleep for 20 milliseconds
             End If
         End While

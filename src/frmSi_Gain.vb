@@ -78,13 +78,18 @@ Public Class frmSi_Gain
 
 
     Private Sub Write_Gain(ByVal addr As Byte, ByVal gain As Byte)
+        Dim byOld As Byte = m_Device_Param(addr).EEPROM(207)
         ' The cached EEPROM copy changes first because Cmd_129_P sends byte 207 out of that
-        ' buffer.
+        ' buffer. A failed write puts the old gain back in it and in the grid.
         m_Device_Param(addr).EEPROM(207) = CByte(gain)
-        If Not m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 207, 1) Then
-            MsgBox("")
-        End If
-
+        Try
+            If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 207, 1) Then Exit Sub
+            MsgBox("写增益失败！", MsgBoxStyle.Exclamation, "警告")
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "异常")
+        End Try
+        m_Device_Param(addr).EEPROM(207) = byOld
+        Get_Read_Sens_Info_Result(addr)
     End Sub
 
     Private Sub frmSi_Gain_FormClosed(ByVal sender As Object, _
@@ -96,8 +101,9 @@ Public Class frmSi_Gain
     Private Sub ShutDownAllActivities()
         Dim bShutDown As Boolean = True
 
-        ' The DoWork handlers never check CancellationPending, so e.Cancelled stays False.
-        ' Clearing bCheck is what stops wrkReadCode from rescheduling itself.
+        ' The DoWork handlers pass CancellationPending on as e.Cancel, so neither chain goes on.
+        ' Clearing bCheck also stops wrkReadCode from rescheduling itself. DoEvents lets the
+        ' workers' Invoke calls and completions run while this waits.
         bCheck.Checked = False
 
         wrkReadSensInfo.CancelAsync()
@@ -106,6 +112,8 @@ Public Class frmSi_Gain
         While bShutDown
             bShutDown = False
             If wrkReadSensInfo.IsBusy Or wrkReadCode.IsBusy Then
+                bShutDown = True
+                Application.DoEvents()
                 System.Threading.Thread.Sleep(20)
             End If
         End While
@@ -212,7 +220,7 @@ Public Class frmSi_Gain
     Private Sub wrkReadSensInfo_DoWork(ByVal sender As System.Object, _
                                         ByVal e As System.ComponentModel.DoWorkEventArgs) Handles wrkReadSensInfo.DoWork
         ReadSensInfoInWrkThread(Cycle_Count)
-
+        e.Cancel = wrkReadSensInfo.CancellationPending
     End Sub
 
     Private Sub wrkReadSensInfo_RunWorkerCompleted(ByVal sender As System.Object, _
@@ -228,12 +236,14 @@ Public Class frmSi_Gain
             Panel1.Enabled = True
 
 
+            ' A code read btRead paused may still be finishing; its completion goes on polling.
             bCheck.Checked = True
-            wrkReadCode.RunWorkerAsync()
+            If Not wrkReadCode.IsBusy Then wrkReadCode.RunWorkerAsync()
 
         Else
             For X As Byte = Cycle_Count To 15
                 If m_Device_Param(X).OnlineFlag Then
+                    Cycle_Count = X
                     wrkReadSensInfo.RunWorkerAsync()
                     Exit Sub
                 End If
@@ -242,8 +252,8 @@ Public Class frmSi_Gain
             Cycle_Count = 0
             Panel1.Enabled = True
             ' btRead can restart the sensor pass while code polling still runs.
+            bCheck.Checked = True
             If Not wrkReadCode.IsBusy Then
-                bCheck.Checked = True
                 wrkReadCode.RunWorkerAsync()
             End If
         End If
@@ -262,12 +272,15 @@ Public Class frmSi_Gain
                 If m_Device_Param(rowIdx).OnlineFlag = False Then
                     Exit Sub
                 End If
-                ' Only values 0 to 7 have a list entry, so other values show blank.
+                ' Only values 0 to 7 have a list entry, so other values show blank. Showing the
+                ' stored gain is no choice of the user's, so it writes nothing.
+                RemoveHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Temp_SelectedIndexChanged
                 If m_Device_Param(rowIdx).EEPROM(207) > 7 Then
                     cmb_Gain.Text = Nothing
                 Else
                     cmb_Gain.SelectedIndex = m_Device_Param(rowIdx).EEPROM(207)
                 End If
+                AddHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Temp_SelectedIndexChanged
 
                 Dim rec As Rectangle = Dgv1.GetCellDisplayRectangle(Dgv1.CurrentCell.ColumnIndex, Dgv1.CurrentCell.RowIndex, False)
 
@@ -286,6 +299,8 @@ Public Class frmSi_Gain
 
     Private Sub btRead_Click(ByVal sender As System.Object, _
                              ByVal e As System.EventArgs) Handles btRead.Click
+        ' As at load, code polling pauses while the sensor pass runs, since both use Cycle_Count.
+        bCheck.Checked = False
         Read_Sens_Info()
     End Sub
 
@@ -293,6 +308,7 @@ Public Class frmSi_Gain
     Private Sub wrkReadCode_DoWork(ByVal sender As System.Object, _
                                     ByVal e As System.ComponentModel.DoWorkEventArgs) Handles wrkReadCode.DoWork
         ReadCodeInWrkThread(Cycle_Count)
+        e.Cancel = wrkReadCode.CancellationPending
     End Sub
 
     Private Sub wrkReadCode_RunWorkerCompleted(ByVal sender As System.Object, _
@@ -313,6 +329,7 @@ Public Class frmSi_Gain
                 ' Polling continues only while some board at or after Cycle_Count is online with
                 ' byDevId 3.
                 If m_Device_Param(X).OnlineFlag AndAlso (m_Device_Connection(X).byDevId = 3) Then
+                    Cycle_Count = X
                     wrkReadCode.RunWorkerAsync()
                     Exit Sub
                 End If

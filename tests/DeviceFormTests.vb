@@ -27,14 +27,24 @@ Public Class DeviceFormTests
     End Sub
 
     <Fact>
-    Public Sub InfoWarnsOnAnEmptyMessage()
+    Public Sub InfoWarnsOnAnEmptyFieldAndShowsAFailedWrite()
         Ui(Sub()
             Dim frm As frmInfo = Open(4, Main.基本信息ToolStripMenuItem)
             WaitFor(Function() frm.btSet.Enabled AndAlso frm.txtTag.Text <> "")
             frm.txtMessage.Text = ""
             Run(frm, "Write_Info", CByte(4))
-            frm.Close()
             Assert.Contains("消息不得为空！", Shown)
+            ' An empty assembly number stops the write before anything is sent.
+            frm.txtMessage.Text = "NOT SENT" : frm.txtAssemblyNumber.Text = ""
+            Run(frm, "Write_Info", CByte(4))
+            Assert.Contains("装配号不得为空！", Shown)
+            Assert.True(m_cHartComms.Cmd_12(4))
+            Assert.NotEqual("NOT SENT", m_Device_Param(4).strMessage.Trim())
+            ' A write that fails part way is shown, and the window is given back.
+            frm.txtAssemblyNumber.Text = "12a"
+            frm.btSet.PerformClick()
+            WaitFor(Function() frm.btSet.Enabled AndAlso Shown.Count = 3)
+            frm.Close()
                End Sub)
     End Sub
 
@@ -60,6 +70,8 @@ Public Class DeviceFormTests
                 frm.Close()
                 SetRig(0, 20, 0)
             End Try
+            ' Closing waits for the live reading under way, and starts no other.
+            Assert.False(CType(Member(frm, "wrkScan"), ComponentModel.BackgroundWorker).IsBusy)
                End Sub)
     End Sub
 
@@ -100,9 +112,36 @@ Public Class DeviceFormTests
             frm.btSendChkData.PerformClick()
             Assert.True(m_cHartComms.Cmd_2(1))
             Assert.Equal(12.0F, m_Device_Param(1).fPV_Current)
+            ' While the device does not answer (a unique ID no device has), the loop can't be
+            ' released and the dialog keeps no close box.
+            m_Device_Connection(1).abyUniqueID(4) = &HEE
             frm.btStopChk.PerformClick()
+            Assert.Contains("退出固定回路电流失败!", Shown)
+            Assert.False(frm.ControlBox)
+            Assert.True(m_cHartComms.Cmd_0(1))
+            frm.btStopChk.PerformClick()
+            Assert.True(frm.ControlBox)
             Assert.True(m_cHartComms.Cmd_2(1))
             Assert.Equal(4.0F, m_Device_Param(1).fPV_Current)
+            frm.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LoopCalibrationShowsABadReadingAndKeepsTheDialogUntilTheLoopIsReleased()
+        Ui(Sub()
+            Dim frm As frmLoopCal = Open(1, Main.电流微调ToolStripMenuItem)
+            frm.btStartCal.PerformClick()
+            frm.txtTheor.SelectedItem = "4mA"
+            frm.txtCal.Text = "4.0x" : frm.btSendCalData.PerformClick()
+            Assert.Single(Shown)
+            m_Device_Connection(1).abyUniqueID(4) = &HEE
+            frm.btStopCal.PerformClick()
+            Assert.Contains("退出固定电流模式失败!", Shown)
+            Assert.False(frm.ControlBox)
+            Assert.True(m_cHartComms.Cmd_0(1))
+            frm.btStopCal.PerformClick()
+            Assert.True(frm.ControlBox)
             frm.Close()
                End Sub)
     End Sub
@@ -211,18 +250,40 @@ Public Class DeviceFormTests
     Public Sub SiGainIsShownWrittenAndChangesTheCode()
         Ui(Sub()
             SetRig(500, 20, 0)
+            Online(1)
             Dim frm As frmSi_Gain = Open(2, Main.传感器增益设置ToolStripMenuItem)
             Try
                 WaitFor(Function() "8".Equals(frm.Dgv1.Rows(2).Cells(4).Value) AndAlso frm.Dgv1.Rows(2).Cells(3).Value IsNot Nothing)
                 Assert.Equal(35000.0F, CSng(frm.Dgv1.Rows(2).Cells(3).Value))
+                ' Only the Si boards' codes are polled, not the Cap's at 1.
+                Pump(600)
+                Assert.Null(frm.Dgv1.Rows(1).Cells(3).Value)
                 Run(frm, "Write_Gain", CByte(2), CByte(4))
                 Assert.True(m_cHartComms.Cmd_133_P(2))
                 Assert.Equal(60000.0F, m_Device_Param(2).fPVCode)
+                ' Clicking the gain cell offers the stored gain and writes nothing.
+                frm.Dgv1.CurrentCell = frm.Dgv1.Rows(2).Cells(4)
+                Run(frm, "Dgv1_CellClick", frm.Dgv1, New DataGridViewCellEventArgs(4, 2))
+                Dim gain As ComboBox = Member(frm, "cmb_Gain")
+                Assert.True(gain.Visible)
+                Assert.Equal("16", gain.Text)
             Finally
                 Run(frm, "Write_Gain", CByte(2), CByte(3))
                 frm.Close()
                 SetRig(0, 20, 0)
             End Try
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SiGainClosedWhileReadingLeavesNoReadRunning()
+        Ui(Sub()
+            Online(4)
+            Dim frm As frmSi_Gain = Open(2, Main.传感器增益设置ToolStripMenuItem)
+            frm.Close()
+            Pump(500)
+            Assert.False(CType(Member(frm, "wrkReadSensInfo"), ComponentModel.BackgroundWorker).IsBusy)
+            Assert.False(CType(Member(frm, "wrkReadCode"), ComponentModel.BackgroundWorker).IsBusy)
                End Sub)
     End Sub
 
