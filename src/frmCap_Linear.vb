@@ -151,14 +151,16 @@ Public Class frmCap_Linear
         For i As Byte = 1 To frm.bPoint
             frm.fSp(i) = SP(ScanADCAddress)(i)
         Next
-        frm.ShowDialog()
-        ' As in the temperature compensation, every device takes the same set points.
-        Array.Clear(Collected, 0, Collected.Length)
-        For Each item As String In ListBox1.Items
-            For i As Byte = 1 To frm.bPoint
-                SP(CByte(item))(i) = frm.fSp(i)
+        ' As in the temperature compensation, a dialog ended with OK gives every device the same
+        ' set points.
+        If frm.ShowDialog() = DialogResult.OK Then
+            Array.Clear(Collected, 0, Collected.Length)
+            For Each item As String In ListBox1.Items
+                For i As Byte = 1 To frm.bPoint
+                    SP(CByte(item))(i) = frm.fSp(i)
+                Next
             Next
-        Next
+        End If
         frm.Close()
         Disp_Select_Device_Info(ScanADCAddress)
     End Sub

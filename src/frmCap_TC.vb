@@ -312,6 +312,7 @@ Public Class frmCap_TC
                 m_Device_Param(addr).TC_LT_Tadc(1) = -30
                 m_Device_Param(addr).TC_HT_Tadc(1) = 70
             Next
+            ListBox1.SelectedItem = ListBox1.Items(0)
             ScanADCAddress = ListBox1.Items(0).ToString
             Disp_Select_Device_Info(ScanADCAddress)
         Else
@@ -840,16 +841,17 @@ Public Class frmCap_TC
         frm.sp(3) = m_Device_Param(ScanADCAddress).TC_SP(3)
         frm.sp(4) = m_Device_Param(ScanADCAddress).TC_SP(4)
         frm.sp(5) = m_Device_Param(ScanADCAddress).TC_SP(5)
-        frm.ShowDialog()
-        Dim sp() As Single = frm.sp
+        ' Only a dialog ended with OK gives new set points.
+        If frm.ShowDialog() = DialogResult.OK Then
+            Dim sp() As Single = frm.sp
+            For i As Byte = 0 To ListBox1.Items.Count - 1
+                Dim addr As Byte = ListBox1.Items(i)
+                ' Every device gets its own copy, so a later write through one device's TC_SP
+                ' leaves the others alone.
+                m_Device_Param(addr).TC_SP = sp.Clone()
+            Next
+        End If
         frm.Close()
-        For i As Byte = 0 To ListBox1.Items.Count - 1
-            Dim addr As Byte = ListBox1.Items(i)
-            ' Every device gets the same array instance, so a later element write through any
-            ' device's TC_SP is seen by all devices. The dialog's values are applied however the
-            ' dialog was closed.
-            m_Device_Param(addr).TC_SP = sp
-        Next
         Disp_Select_Device_Info(ScanADCAddress)
     End Sub
 
@@ -912,9 +914,10 @@ Public Class frmCap_TC
             ' does not reset the count here, so the ticks need not be consecutive.
             If PressControls.cntStable >= 30 Then
                 ' This runs on the UI thread and blocks it for the whole read. PointAutoAdd inside
-                ' it sets the next pressure.
-                Read_All_ADC()
+                ' it sets the next pressure. The count is reset first, so ticks while a warning
+                ' box is open start no second read.
                 PressControls.cntStable = 0
+                Read_All_ADC()
             End If
         End If
     End Sub

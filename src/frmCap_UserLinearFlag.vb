@@ -49,11 +49,12 @@ Public Class frmCap_UserLinearFlag
         End If
 
         Me.GroupBox1.Enabled = False
+        Dim byOld As Byte = m_Device_Param(addr).EEPROM(73)
 
         Try
             If Me.cmbFlag.Text = "启用" Then
-                ' The cached memory image is changed before sending, so it keeps the new value
-                ' even if the write fails.
+                ' The cached memory image is changed before sending, since the write sends it; a
+                ' failed write puts the old value back.
                 m_Device_Param(addr).EEPROM(73) = 187
             Else
                 m_Device_Param(addr).EEPROM(73) = 0
@@ -61,9 +62,11 @@ Public Class frmCap_UserLinearFlag
 
             Disp_Percent(1, 1)
             If Not m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 73, 1) Then
+                m_Device_Param(addr).EEPROM(73) = byOld
                 MsgBox("设置用户校准状态失败！", vbExclamation, "警告")
             End If
         Catch ex As Exception
+            m_Device_Param(addr).EEPROM(73) = byOld
             MsgBox(ex.Message, vbExclamation, "警告")
         End Try
 

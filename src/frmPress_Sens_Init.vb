@@ -247,7 +247,7 @@ Public Class frmPress_Sens_Init
         For Each tnDeviceMain In frmMain.DeviceList.Nodes
             For Each tnDevice In tnDeviceMain.Nodes
                 '设置进度指示
-                Call Disp_Percent(u8Count, frmMain.DeviceList.Nodes.Count)
+                Call Disp_Percent(u8Count, Offset)
 
                 u8DevAddr = tnDevice.Tag
                 ' A failed device is only recorded, and the loop goes on to the next one.

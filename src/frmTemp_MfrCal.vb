@@ -334,8 +334,8 @@ Public Class frmTemp_MfrCal
     End Sub
 
     Private Sub btWrC_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btWrC.Click
-        ' The check uses the range selected in cbType.
-        If Check_Data(cbType.Text) = False Then
+        ' The check uses the range the device reported, which Down_Current selects and downloads.
+        If Check_Data(m_Device_Param(CurrAddress).strTemp_Type) = False Then
             MsgBox("采集数据不完整！", MsgBoxStyle.Exclamation, "警告")
         Else
             Call Down_Current()

@@ -132,7 +132,7 @@ Public Class frmTemp_MfrConfig
         If cmbSensorType.Text = "Pt100" Or cmbSensorType.Text = "Pt1000" Or _
              cmbSensorType.Text = "Cu50" Or cmbSensorType.Text = "Cu100" Or _
              cmbSensorType.Text = "400ohms" Or cmbSensorType.Text = "4000ohms" Then
-            If txtWireRes.Text = "" Then
+            If Not IsNumeric(txtWireRes.Text) Then
                 MsgBox("请输入导线电阻！", MsgBoxStyle.Exclamation, "提示")
                 txtWireRes.Focus()
                 Exit Sub
@@ -171,8 +171,8 @@ Public Class frmTemp_MfrConfig
             If .Text = "Pt100" Or .Text = "Pt1000" Or _
                 .Text = "Cu50" Or .Text = "Cu100" Or _
                 .Text = "400ohms" Or .Text = "4000ohms" Then
-                ' Single.Parse follows the current culture and throws on text that is not a
-                ' number.
+                ' Single.Parse follows the current culture; btSet_Click lets only a number
+                ' through.
                 fWireRes = Single.Parse(txtWireRes.Text)
                 If m_cHartComms.Cmd_135_T(CurrentAddress, fWireRes) = False Then
                     MsgBox("写导线电阻失败！", MsgBoxStyle.Exclamation, "警告")

@@ -77,6 +77,36 @@ Public Class CalibrationTests
            End Sub)
     End Sub
 
+    <Fact>
+    Public Sub CompensationSetPointsChangeOnlyOnOkAndStayEachDevicesOwn()
+        Ui(Sub()
+               Main.DeviceList.Nodes(0).Nodes.Clear()
+               Online(2) : Online(5)
+               Dim frm As frmCap_TC = Program.Click(Main.温度补偿ToolStripMenuItem1)
+               Dim ok As Boolean = False
+               Dim typing As New Timer With {.Interval = 50}
+               AddHandler typing.Tick, Sub()
+                                           For Each dialog As frmTC_ResetSP In Application.OpenForms.OfType(Of frmTC_ResetSP)().ToList()
+                                               typing.Stop()
+                                               dialog.txtStandP1.Text = "10"
+                                               If ok Then dialog.btOK.PerformClick() Else dialog.Close()
+                                           Next
+                                       End Sub
+               ' The dialog shows the first device's points; closed without OK it changes nothing.
+               typing.Start()
+               frm.btResetSP.PerformClick()
+               Assert.Equal({1000.0F, 100.0F}, {m_Device_Param(2).TC_SP(5), m_Device_Param(5).TC_SP(5)})
+               ok = True : typing.Start()
+               frm.btResetSP.PerformClick()
+               Assert.Equal({10.0F, 10.0F}, {m_Device_Param(2).TC_SP(1), m_Device_Param(5).TC_SP(1)})
+               frm.Close()
+               ' Opened again, each device spreads its points over its own sensor range.
+               frm = Program.Click(Main.温度补偿ToolStripMenuItem1)
+               Assert.Equal({1000.0F, 100.0F}, {m_Device_Param(2).TC_SP(5), m_Device_Param(5).TC_SP(5)})
+               frm.Close()
+           End Sub)
+    End Sub
+
     ''' <summary>
     ''' Collects an up- and a down-stroke reading at each set point, as the operator does.
     ''' </summary>
@@ -173,7 +203,9 @@ Public Class CalibrationTests
                    frm.btRead.PerformClick()
                    Assert.Equal({"K", "开启"}, {frm.cmbSensorType.Text, frm.cmbColdEnable.Text})
                    frm.cmbSensorType.Text = "Pt100" : frm.txtWireRes.Text = "" : frm.btSet.PerformClick()
-                   Assert.Contains("请输入导线电阻！", Shown)
+                   frm.txtWireRes.Text = "1.5x" : frm.btSet.PerformClick()
+                   Assert.Equal({"请输入导线电阻！", "请输入导线电阻！"}, Shown)
+                   Assert.True(frm.Panel1.Enabled)
                Finally
                    frm.Close()
                End Try
@@ -195,6 +227,14 @@ Public Class CalibrationTests
                        WaitFor(Function() frm.lbAD.Text = code)
                        reads(i).PerformClick()
                    Next
+                   ' The range the device took meanwhile is the one checked, as it is the one sent.
+                   m_cHartComms.Cmd_128_T(3, m_cHartComms.Get_Temp_SensorType_Code("80mV"))
+                   Assert.True(m_cHartComms.Cmd_131_T(3))
+                   frm.btWrC.PerformClick()
+                   Assert.Equal({"采集数据不完整！"}, Shown)
+                   Shown.Clear()
+                   m_cHartComms.Cmd_128_T(3, m_cHartComms.Get_Temp_SensorType_Code("400ohms"))
+                   Assert.True(m_cHartComms.Cmd_131_T(3))
                    frm.btWrC.PerformClick()
                    Assert.Contains("下载[400ohms]线性数据成功！", Shown)
                    SetRig(0, 20, 250)
