@@ -261,6 +261,9 @@ Public Class CalibrationTests
                    frm.Close()
                    SetRig(0, 20, 0)
                End Try
+               ' Closed, the window reads no more codes.
+               Pump(300)
+               Assert.False(CType(Member(frm, "wkScan"), ComponentModel.BackgroundWorker).IsBusy)
            End Sub)
     End Sub
 End Class
