@@ -103,6 +103,20 @@ Public Class DeviceFormTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' While the device at 1 does not answer (a unique ID no device has), stopping can't release
+    ''' the loop and the dialog keeps no close box; once it answers again, stopping does.
+    ''' </summary>
+    Private Sub StopOnlyOnceTheDeviceAnswers(ByVal frm As frmLoopCal, ByVal stopButton As Button, ByVal warning As String)
+        m_Device_Connection(1).abyUniqueID(4) = &HEE
+        stopButton.PerformClick()
+        Assert.Contains(warning, Shown)
+        Assert.False(frm.ControlBox)
+        Assert.True(m_cHartComms.Cmd_0(1))
+        stopButton.PerformClick()
+        Assert.True(frm.ControlBox)
+    End Sub
+
     <Fact>
     Public Sub LoopTestFixesTheCurrentUntilStopped()
         Ui(Sub()
@@ -112,15 +126,7 @@ Public Class DeviceFormTests
             frm.btSendChkData.PerformClick()
             Assert.True(m_cHartComms.Cmd_2(1))
             Assert.Equal(12.0F, m_Device_Param(1).fPV_Current)
-            ' While the device does not answer (a unique ID no device has), the loop can't be
-            ' released and the dialog keeps no close box.
-            m_Device_Connection(1).abyUniqueID(4) = &HEE
-            frm.btStopChk.PerformClick()
-            Assert.Contains("退出固定回路电流失败!", Shown)
-            Assert.False(frm.ControlBox)
-            Assert.True(m_cHartComms.Cmd_0(1))
-            frm.btStopChk.PerformClick()
-            Assert.True(frm.ControlBox)
+            StopOnlyOnceTheDeviceAnswers(frm, frm.btStopChk, "退出固定回路电流失败!")
             Assert.True(m_cHartComms.Cmd_2(1))
             Assert.Equal(4.0F, m_Device_Param(1).fPV_Current)
             frm.Close()
@@ -135,13 +141,7 @@ Public Class DeviceFormTests
             frm.txtTheor.SelectedItem = "4mA"
             frm.txtCal.Text = "4.0x" : frm.btSendCalData.PerformClick()
             Assert.Single(Shown)
-            m_Device_Connection(1).abyUniqueID(4) = &HEE
-            frm.btStopCal.PerformClick()
-            Assert.Contains("退出固定电流模式失败!", Shown)
-            Assert.False(frm.ControlBox)
-            Assert.True(m_cHartComms.Cmd_0(1))
-            frm.btStopCal.PerformClick()
-            Assert.True(frm.ControlBox)
+            StopOnlyOnceTheDeviceAnswers(frm, frm.btStopCal, "退出固定电流模式失败!")
             frm.Close()
                End Sub)
     End Sub
