@@ -25,14 +25,14 @@ Partial Public Class frmMain
         PressControls.c7250xi = False
         PressControls.cPPC4E = False
         Refresh()
-        Dim frPPC4EXX As New frmPPC4EX
-        frPPC4EXX.MdiParent = Me
-        frPPC4EXX.Top = 0
-        frPPC4EXX.Dock = DockStyle.Top
-        frPPC4EXX.conPort = con_port
+        Dim frm As New frmPPC4EX
+        frm.MdiParent = Me
+        frm.Top = 0
+        frm.Dock = DockStyle.Top
+        frm.conPort = con_port
         ' After Show, the controller menu and its port setting are disabled. A second controller
         ' window cannot then be opened, and the controller port cannot change while one is open.
-        frPPC4EXX.Show()
+        frm.Show()
         控制器CToolStripMenuItem.Enabled = False
         menuControlsPortSet.Enabled = False
     End Sub
@@ -55,12 +55,12 @@ Partial Public Class frmMain
         PressControls.c7250xi = False
         PressControls.cPPC4E = False
         Refresh()
-        Dim frRuskaXXX As New frmRuska
-        frRuskaXXX.MdiParent = Me
-        frRuskaXXX.Top = 0
-        frRuskaXXX.Dock = DockStyle.Top
-        frRuskaXXX.conPort = con_port
-        frRuskaXXX.Show()
+        Dim frm As New frmRuska
+        frm.MdiParent = Me
+        frm.Top = 0
+        frm.Dock = DockStyle.Top
+        frm.conPort = con_port
+        frm.Show()
         控制器CToolStripMenuItem.Enabled = False
         menuControlsPortSet.Enabled = False
     End Sub
@@ -80,79 +80,79 @@ Partial Public Class frmMain
     ''' A node must be selected; with none, SelectedNode is Nothing and reading Tag throws.
     ''' </summary>
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
-        Dim fr28 As frmPress_Sens_Init
-        fr28 = New frmPress_Sens_Init()
-        fr28.MdiParent = Me
-        fr28.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As frmPress_Sens_Init
+        frm = New frmPress_Sens_Init()
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         ' Refresh repaints the main window before the child window appears.
         Refresh()
-        fr28.Show()
+        frm.Show()
 
     End Sub
 
     Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
-        Dim fr42 As New frmCap_TC
-        fr42.MdiParent = Me
-        fr42.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmCap_TC
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr42.Show()
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
-        Dim fr43 As New frmCap_Linear
-        fr43.MdiParent = Me
-        fr43.Tag = "制造商"
+        Dim frm As New frmCap_Linear
+        frm.MdiParent = Me
+        frm.Tag = "制造商"
         Refresh()
-        fr43.Show()
+        frm.Show()
     End Sub
 
 
     Private Sub 组态ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 组态ToolStripMenuItem.Click
-        Dim fr3 As new frmCfg()
-        fr3.MdiParent = Me
-        fr3.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As new frmCfg()
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr3.Show()
+        frm.Show()
     End Sub
 
     Private Sub 基本信息ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 基本信息ToolStripMenuItem.Click
-        Dim fr2 As new frmInfo()
-        fr2.MdiParent = Me
-        fr2.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As new frmInfo()
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr2.Show()
+        frm.Show()
     End Sub
 
     Private Sub 电流微调ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 电流微调ToolStripMenuItem.Click
-        Dim fr5 As New frmLoopCal
-        fr5.MdiParent = Me
-        fr5.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmLoopCal
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr5.Show()
+        frm.Show()
     End Sub
 
     Private Sub 小数位数设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 小数位数设置ToolStripMenuItem.Click
-        Dim fr8 As New frmWP_Point_Offset
-        fr8.MdiParent = Me
-        fr8.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmWP_Point_Offset
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr8.Show()
+        frm.Show()
     End Sub
 
     Private Sub 介质密度液位ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 介质密度液位ToolStripMenuItem.Click
-        Dim fr11 As New frmDensity
-        fr11.MdiParent = Me
-        fr11.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmDensity
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr11.Show()
+        frm.Show()
     End Sub
 
     Private Sub 更改地址ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 更改地址ToolStripMenuItem.Click
-        Dim fr7 As New frmSet_ShtAddress
-        fr7.MdiParent = Me
-        fr7.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmSet_ShtAddress
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr7.Show()
+        frm.Show()
     End Sub
 
     ''' <summary>
@@ -201,101 +201,101 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub 传感器初始化ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 传感器初始化ToolStripMenuItem.Click
-        Dim fr11 As New frmPress_Sens_Init
-        fr11.MdiParent = Me
-        fr11.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmPress_Sens_Init
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr11.Show()
+        frm.Show()
     End Sub
 
     Private Sub 传感器状态ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 传感器状态ToolStripMenuItem.Click
-        Dim fr12 As New frmCap_State
-        fr12.MdiParent = Me
-        fr12.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmCap_State
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr12.Show()
+        frm.Show()
     End Sub
 
     Private Sub 温度补偿ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 温度补偿ToolStripMenuItem1.Click
-        Dim fr21 As New frmCap_TC
-        fr21.MdiParent = Me
-        fr21.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmCap_TC
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr21.Show()
+        frm.Show()
     End Sub
 
     Private Sub 线性补偿ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 线性补偿ToolStripMenuItem.Click
-        Dim fr32 As New frmCap_Linear
-        fr32.MdiParent = Me
+        Dim frm As New frmCap_Linear
+        frm.MdiParent = Me
         ' This window gets a mode string instead of a device address. "制造商" here and "用户" below
         ' select the two calibration modes of the same form.
-        fr32.Tag = "制造商"
+        frm.Tag = "制造商"
         Refresh()
-        fr32.Show()
+        frm.Show()
     End Sub
 
     Private Sub 用户量程校准ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 用户量程校准ToolStripMenuItem1.Click
-        Dim fr33 As New frmCap_Linear
-        fr33.MdiParent = Me
-        fr33.Tag = "用户"
+        Dim frm As New frmCap_Linear
+        frm.MdiParent = Me
+        frm.Tag = "用户"
         Refresh()
-        fr33.Show()
+        frm.Show()
     End Sub
 
     Private Sub 用户量程校准状态ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 用户量程校准状态ToolStripMenuItem.Click
-        Dim fr35 As New frmCap_UserLinearFlag
-        fr35.MdiParent = Me
-        fr35.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmCap_UserLinearFlag
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr35.Show()
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem37_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem37.Click
-        Dim fr2 As New frmInfo()
-        fr2.MdiParent = Me
-        fr2.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmInfo()
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr2.Show()
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem24.Click
-        Dim fr3 As New frmCfg
-        fr3.MdiParent = Me
-        fr3.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmCfg
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr3.Show()
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem38_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem38.Click
-        Dim fr5 As New frmLoopCal
-        fr5.MdiParent = Me
-        fr5.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmLoopCal
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr5.Show()
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem65_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem65.Click
-        Dim fr7 As New frmSet_ShtAddress
-        fr7.MdiParent = Me
-        fr7.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmSet_ShtAddress
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr7.Show()
+        frm.Show()
     End Sub
 
     Private Sub 温ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 温ToolStripMenuItem.Click
-        Dim fr23 As New frmTemp_MfrConfig
-        fr23.MdiParent = Me
-        fr23.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmTemp_MfrConfig
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr23.Show()
+        frm.Show()
     End Sub
 
     Private Sub ToolStripMenuItem60_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem60.Click
-        Dim fr41 As New frmTemp_MfrCal
-        fr41.MdiParent = Me
-        fr41.Tag = DeviceList.SelectedNode.Tag
+        Dim frm As New frmTemp_MfrCal
+        frm.MdiParent = Me
+        frm.Tag = DeviceList.SelectedNode.Tag
         Refresh()
-        fr41.Show()
+        frm.Show()
     End Sub
 
     ''' <summary>
@@ -305,7 +305,7 @@ Partial Public Class frmMain
     Private Sub 变量监视ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 变量监视ToolStripMenuItem.Click
         Dim j As Byte
         Dim count As Byte = 0
-        Dim fr10 As frmScan
+        Dim frm As frmScan
         For j = 0 To 15
             If m_Device_Param(j).OnlineFlag = True Then
                 count = count + 1
@@ -315,10 +315,10 @@ Partial Public Class frmMain
             MsgBox("没有在线设备！", MsgBoxStyle.Exclamation, "警告")
             Exit Sub
         End If
-        fr10 = New frmScan()
-        fr10.MdiParent = Me
+        frm = New frmScan()
+        frm.MdiParent = Me
         Refresh()
-        fr10.Show()
+        frm.Show()
     End Sub
 
 End Class
