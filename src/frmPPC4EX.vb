@@ -353,7 +353,7 @@ Public Class frmPPC4EX
         Catch ex As Exception
         End Try
     End Sub
-    Private Sub wkRdScan_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles wkCycle.DoWork
+    Private Sub wkCycle_DoWork(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles wkCycle.DoWork
         Call ScanInWrkThread()
     End Sub
 
@@ -361,7 +361,7 @@ Public Class frmPPC4EX
     ''' The worker restarts itself after each cycle while chkScan is checked. Opt_Code 255 stops the
     ''' restart.
     ''' </summary>
-    Private Sub wkRdScan_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles wkCycle.RunWorkerCompleted
+    Private Sub wkCycle_RunWorkerCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles wkCycle.RunWorkerCompleted
         If PressControls.Opt_Code = 255 Then '退出命令
             Exit Sub
         End If
@@ -398,7 +398,7 @@ Public Class frmPPC4EX
         ' FormClosed clears it.
         PressControls.cPPC4E = True
         '测试串口是否能可用
-        If FLuke_Rs232_Open(conPort) = False Then
+        If Fluke_Rs232_Open(conPort) = False Then
             MsgBox("控制器连接失败！", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "警告")
             btVent.Enabled = False
             gbSet.Enabled = False
@@ -419,7 +419,7 @@ Public Class frmPPC4EX
     '======================================================================================
     '打开串口
     '======================================================================================
-    Private Function FLuke_Rs232_Open(ByVal cPort As UInt16) As Boolean
+    Private Function Fluke_Rs232_Open(ByVal cPort As UInt16) As Boolean
 
         Try
             '设置串口

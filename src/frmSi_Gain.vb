@@ -65,7 +65,7 @@ Public Class frmSi_Gain
 
             Dgv1.Rows(addr).Cells(1).Value = fLow
             Dgv1.Rows(addr).Cells(2).Value = fHigh
-            ' Setting SelectedIndex raises cmb_Temp_SelectedIndexChanged. No write follows because
+            ' Setting SelectedIndex raises cmb_Gain_SelectedIndexChanged. No write follows because
             ' Read_Sens_Info has already set CurrentCell to Nothing. A stored byte above 7 throws
             ' here, which leaves only the gain cell blank.
             cmb_Gain.SelectedIndex = byTmp
@@ -157,7 +157,7 @@ Public Class frmSi_Gain
         cmb_Gain.Items.Add("32")
         cmb_Gain.Items.Add("64")
         cmb_Gain.Items.Add("128")
-        AddHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Temp_SelectedIndexChanged
+        AddHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Gain_SelectedIndexChanged
 
         ' As a grid child, the combo is placed in the same coordinates that
         ' GetCellDisplayRectangle returns.
@@ -167,7 +167,7 @@ Public Class frmSi_Gain
 
     End Sub
 
-    Private Sub cmb_Temp_SelectedIndexChanged(ByVal sender As Object, _
+    Private Sub cmb_Gain_SelectedIndexChanged(ByVal sender As Object, _
                                             ByVal e As System.EventArgs)
         ' &HFF marks "no row selected", since board addresses are 0 to 15.
         wrGainAddress = &HFF
@@ -274,13 +274,13 @@ Public Class frmSi_Gain
                 End If
                 ' Only values 0 to 7 have a list entry, so other values show blank. Showing the
                 ' stored gain is no choice of the user's, so it writes nothing.
-                RemoveHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Temp_SelectedIndexChanged
+                RemoveHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Gain_SelectedIndexChanged
                 If m_Device_Param(rowIdx).EEPROM(207) > 7 Then
                     cmb_Gain.Text = Nothing
                 Else
                     cmb_Gain.SelectedIndex = m_Device_Param(rowIdx).EEPROM(207)
                 End If
-                AddHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Temp_SelectedIndexChanged
+                AddHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Gain_SelectedIndexChanged
 
                 Dim rec As Rectangle = Dgv1.GetCellDisplayRectangle(Dgv1.CurrentCell.ColumnIndex, Dgv1.CurrentCell.RowIndex, False)
 

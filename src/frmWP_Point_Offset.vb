@@ -3,12 +3,12 @@ Public Class frmWP_Point_Offset
     Private CurrentAddress As Byte
 
 #Region "Event Process"
-    Private Sub frmFault_WriteProtection_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frmWP_Point_Offset_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         ' Pairs with Disable_Opt in Load so the main window is usable again.
         frmMain.Enable_Opt()
     End Sub
 
-    Private Sub frmFault_WriteProtection_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmWP_Point_Offset_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         '禁能读写主窗口
         frmMain.Disable_Opt()
         '从窗体的Tag中取得地址号
@@ -118,7 +118,7 @@ Public Class frmWP_Point_Offset
 
     Private Sub btSet_Offset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btSet_Offset.Click
         Try
-            Dim m_Float As Single
+            Dim fZeroOffset As Single
 
             If txtZeroOffset.Text = "" Then
                 MsgBox("请输入有效的零点迁移值，单位必须为[kPa]!", vbExclamation, "警告")
@@ -127,14 +127,14 @@ Public Class frmWP_Point_Offset
             Else
                 ' Single.Parse throws on non-numeric text, and the Catch below reports it and
                 ' refocuses the box.
-                m_Float = Single.Parse(txtZeroOffset.Text)
+                fZeroOffset = Single.Parse(txtZeroOffset.Text)
             End If
 
             Panel1.Enabled = False
             Disp_Percent(1, 1)
 
             '设置偏移值
-            HartDLL.BHDrv_PutFloat(m_Float, 16, m_Device_Param(CurrentAddress).EEPROM(0), 1)
+            HartDLL.BHDrv_PutFloat(fZeroOffset, 16, m_Device_Param(CurrentAddress).EEPROM(0), 1)
 
             If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, 16, 4)) Then
                 MsgBox("设置零点偏移值失败!", vbExclamation, "警告")

@@ -34,7 +34,7 @@ Module mdGlobal
         ''' </summary>
         POWER_USER = 72
         TEMP_COEFF = 24
-        TKO = 36
+        TK0 = 36
         TK1 = 48
         TK2 = 60
         TK3 = 240

@@ -112,16 +112,16 @@ Module mdLinear
     End Sub
 
     ''' <summary>
-    ''' power is the count of coefficients, not the degree. With power=3, coee={1,2,3} and vx=2, the
+    ''' power is the count of coefficients, not the degree. With power=3, coef={1,2,3} and vx=2, the
     ''' result is 1+4+12=17. power=0 underflows Byte and throws OverflowException.
     ''' </summary>
-    Public Function Sum_Power(ByVal power As Byte, ByVal vx As Single, ByVal coee() As Double) As Single
+    Public Function Sum_Power(ByVal power As Byte, ByVal vx As Single, ByVal coef() As Double) As Single
         Dim sum As Single
         Dim itemp As Byte
         Dim temp As Single
         sum = 0.0
         For itemp = CByte(0) To power - CByte(1)
-            temp = coee(itemp)
+            temp = coef(itemp)
             sum = CSng(sum + temp * vx ^ itemp)
         Next itemp
         Return sum
@@ -139,7 +139,7 @@ Module mdLinear
     ''' Returns the signed residual with the largest magnitude over points 1 to power. Residuals of
     ''' 0.2, -0.5 and 0.3 return -0.5, and on ties the earlier point wins.
     ''' </summary>
-    Public Function Lin_Error(ByVal power As Byte, ByVal vx() As Double, ByVal coee() As Double, ByVal sy() As Double) As Single
+    Public Function Lin_Error(ByVal power As Byte, ByVal vx() As Double, ByVal coef() As Double, ByVal sy() As Double) As Single
 
         Dim itemp As Byte
         Dim temp As Single
@@ -148,7 +148,7 @@ Module mdLinear
         sum = 0.0
         For itemp = CByte(1) To power
             ttemp = CSng(vx(itemp))
-            temp = CSng(Sum_Power(power, ttemp, coee) - sy(itemp))
+            temp = CSng(Sum_Power(power, ttemp, coef) - sy(itemp))
             If abs(temp) > abs(sum) Then
                 sum = temp
             End If
