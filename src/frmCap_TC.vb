@@ -117,11 +117,11 @@ Public Class frmCap_TC
             Disp_Percent(100 * (cnt + 1) / ListBox1.Items.Count, 100)
             ' Eight bytes from EEPROM offset 197 hold the lower and upper sensor limits as two
             ' floats, at 197 and 201.
-            If Not m_cHartComms.Cmd_130_P(addr, 197, 8) Then
+            If Not m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SENSOR_LOW, 8) Then
                 strError &= "读取[地址" & addr.ToString & "]传感器量程失败！" & vbCrLf
             Else
-                m_Device_Param(addr).fPV_SensLower = HartDLL.BHDrv_PickFloat(197, m_Device_Param(addr).EEPROM(0), 1)
-                m_Device_Param(addr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(201, m_Device_Param(addr).EEPROM(0), 1)
+                m_Device_Param(addr).fPV_SensLower = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
+                m_Device_Param(addr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
                 ' This gives five evenly spaced set points. For example, limits 0 and 100 give 0,
                 ' 25, 50, 75 and 100.
                 Dim sp As Single = (m_Device_Param(addr).fPV_SensUpper - m_Device_Param(addr).fPV_SensLower) / 4
@@ -129,11 +129,11 @@ Public Class frmCap_TC
                     m_Device_Param(addr).TC_SP(i + 1) = m_Device_Param(addr).fPV_SensLower + i * sp
                 Next
                 ' The serial number is read only when the range read succeeded.
-                If Not m_cHartComms.Cmd_130_P(addr, 20, 3) Then
+                If Not m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SN, 3) Then
                     strError &= "读取[地址" & addr.ToString & "]传感器序列号失败！" & vbCrLf
                 Else
                     ' Three bytes at offset 20, shown as six hex digits.
-                    m_Device_Param(addr).strPV_SensSn = HartDLL.BHDrv_PickInt24(20, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
+                    m_Device_Param(addr).strPV_SensSn = HartDLL.BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
                 End If
             End If
         Next
@@ -588,24 +588,24 @@ Public Class frmCap_TC
                 ' Fifteen singles are stored, three per coefficient, at offsets 36, 48, 60, 240
                 ' and 252. Each block is 12 bytes and must match the lengths in the Cmd_129_P
                 ' calls below.
-                FloatToBytes(A0(i), devtmp.EEPROM, 36 + i * 4)         '4个压力分段线性 四阶系数（低-常-高） A0
-                FloatToBytes(A1(i), devtmp.EEPROM, 48 + i * 4)         '4个压力分段线性 四阶系数（低-常-高） A1
-                FloatToBytes(A2(i), devtmp.EEPROM, 60 + i * 4)         '4个压力分段线性 四阶系数（低-常-高） A2
-                FloatToBytes(A3(i), devtmp.EEPROM, 240 + i * 4)        '4个压力分段线性 四阶系数（低-常-高） A3
-                FloatToBytes(A4(i), devtmp.EEPROM, 252 + i * 4)        '4个压力分段线性 四阶系数（低-常-高） A4
+                FloatToBytes(A0(i), devtmp.EEPROM, PRESS_EEPROM.TK0 + i * 4)         '4个压力分段线性 四阶系数（低-常-高） A0
+                FloatToBytes(A1(i), devtmp.EEPROM, PRESS_EEPROM.TK1 + i * 4)         '4个压力分段线性 四阶系数（低-常-高） A1
+                FloatToBytes(A2(i), devtmp.EEPROM, PRESS_EEPROM.TK2 + i * 4)         '4个压力分段线性 四阶系数（低-常-高） A2
+                FloatToBytes(A3(i), devtmp.EEPROM, PRESS_EEPROM.TK3 + i * 4)        '4个压力分段线性 四阶系数（低-常-高） A3
+                FloatToBytes(A4(i), devtmp.EEPROM, PRESS_EEPROM.TK4 + i * 4)        '4个压力分段线性 四阶系数（低-常-高） A4
             Next
             If DispPerFlag Then Disp_Percent(1, 6)
             ' Blocks are written one by one, and the first failure returns False with the earlier
             ' blocks already written. Cmd_42 is sent only after all five succeed.
-            If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, 36, 12) Then
+            If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, PRESS_EEPROM.TK0, 12) Then
                 If DispPerFlag Then Disp_Percent(2, 6)
-                If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, 48, 12) Then
+                If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, PRESS_EEPROM.TK1, 12) Then
                     If DispPerFlag Then Disp_Percent(3, 6)
-                    If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, 60, 12) Then
+                    If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, PRESS_EEPROM.TK2, 12) Then
                         If DispPerFlag Then Disp_Percent(4, 6)
-                        If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, 240, 12) Then
+                        If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, PRESS_EEPROM.TK3, 12) Then
                             If DispPerFlag Then Disp_Percent(5, 6)
-                            If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, 252, 12) Then
+                            If m_cHartComms.Cmd_129_P(dAddress, devtmp.EEPROM, PRESS_EEPROM.TK4, 12) Then
                                 If DispPerFlag Then Disp_Percent(6, 6)
                                 '-----------------------------------------------------------------
                                 If m_cHartComms.Cmd_42(dAddress) Then

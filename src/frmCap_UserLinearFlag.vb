@@ -21,10 +21,10 @@ Public Class frmCap_UserLinearFlag
         Me.GroupBox1.Enabled = False
 
         Disp_Percent(1, 1)
-        If m_cHartComms.Cmd_130_P(addr, 73, 1) Then
+        If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.USER_LINEAR_FLAG, 1) Then
             ' Byte 73 of the device memory image holds the flag; only 187 shows as enabled, and
             ' any other value shows as disabled.
-            If m_Device_Param(addr).EEPROM(73) = 187 Then
+            If m_Device_Param(addr).EEPROM(PRESS_EEPROM.USER_LINEAR_FLAG) = 187 Then
                 Me.cmbFlag.Text = "启用"
             Else
                 Me.cmbFlag.Text = "禁用"
@@ -49,24 +49,24 @@ Public Class frmCap_UserLinearFlag
         End If
 
         Me.GroupBox1.Enabled = False
-        Dim byOld As Byte = m_Device_Param(addr).EEPROM(73)
+        Dim byOld As Byte = m_Device_Param(addr).EEPROM(PRESS_EEPROM.USER_LINEAR_FLAG)
 
         Try
             If Me.cmbFlag.Text = "启用" Then
                 ' The cached memory image is changed before sending, since the write sends it; a
                 ' failed write puts the old value back.
-                m_Device_Param(addr).EEPROM(73) = 187
+                m_Device_Param(addr).EEPROM(PRESS_EEPROM.USER_LINEAR_FLAG) = 187
             Else
-                m_Device_Param(addr).EEPROM(73) = 0
+                m_Device_Param(addr).EEPROM(PRESS_EEPROM.USER_LINEAR_FLAG) = 0
             End If
 
             Disp_Percent(1, 1)
-            If Not m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 73, 1) Then
-                m_Device_Param(addr).EEPROM(73) = byOld
+            If Not m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, PRESS_EEPROM.USER_LINEAR_FLAG, 1) Then
+                m_Device_Param(addr).EEPROM(PRESS_EEPROM.USER_LINEAR_FLAG) = byOld
                 MsgBox("设置用户校准状态失败！", vbExclamation, "警告")
             End If
         Catch ex As Exception
-            m_Device_Param(addr).EEPROM(73) = byOld
+            m_Device_Param(addr).EEPROM(PRESS_EEPROM.USER_LINEAR_FLAG) = byOld
             MsgBox(ex.Message, vbExclamation, "警告")
         End Try
 

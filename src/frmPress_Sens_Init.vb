@@ -31,16 +31,16 @@ Public Class frmPress_Sens_Init
 
         ' Reading 19 bytes from offset 4 covers the user limits at 8 and 12 and the serial at 20
         ' to 22. The sensor limits are read only if this read succeeds.
-        If m_cHartComms.Cmd_130_P(addr, 4, 19) Then
+        If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.DENSITY, 19) Then
             ' The "X6" format matches the six-character hex entry box.
-            txtSn.Text = BHDrv_PickInt24(20, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
-            txtZero.Text = BHDrv_PickFloat(8, m_Device_Param(addr).EEPROM(0), 1).ToString
-            txtSpan.Text = BHDrv_PickFloat(12, m_Device_Param(addr).EEPROM(0), 1).ToString
+            txtSn.Text = BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
+            txtZero.Text = BHDrv_PickFloat(PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), 1).ToString
+            txtSpan.Text = BHDrv_PickFloat(PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), 1).ToString
             '设置进度指示
             Call Disp_Percent(2, 2)
-            If m_cHartComms.Cmd_130_P(addr, 197, 19) Then
-                txtSensorLow.Text = BHDrv_PickFloat(197, m_Device_Param(addr).EEPROM(0), 1).ToString
-                txtSensorUp.Text = BHDrv_PickFloat(201, m_Device_Param(addr).EEPROM(0), 1).ToString
+            If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SENSOR_LOW, 19) Then
+                txtSensorLow.Text = BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1).ToString
+                txtSensorUp.Text = BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1).ToString
             Else
                 MsgBox("读传感器初始信息失败！", MsgBoxStyle.Exclamation, "警告")
             End If
@@ -70,27 +70,27 @@ Public Class frmPress_Sens_Init
         ' caller stops on False.
         Try
             '开关量输出模式
-            Call BHDrv_PutFloat(CSng(0.2), 0, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(CSng(0.2), PRESS_EEPROM.DAMP, m_Device_Param(addr).EEPROM(0), 1)
             '开关量输出模式
-            Call BHDrv_PutFloat(CSng(1.0), 4, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(CSng(1.0), PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), 1)
             '量程下限，Zero
-            Call BHDrv_PutFloat(Single.Parse(txtZero.Text), 8, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtZero.Text), PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), 1)
             '量程上限，Span
-            Call BHDrv_PutFloat(Single.Parse(txtSpan.Text), 12, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtSpan.Text), PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), 1)
             '回差
-            Call BHDrv_PutFloat(CSng(0.0), 16, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(CSng(0.0), PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), 1)
 
             '传感器序列号
             Dim u32SnValue As UInt64
             ' The serial is parsed as hex, then this device's offset is added, so offset 2 on
             ' "00A0F0" stores 0x00A0F2. Non-hex text throws here and is reported as bad input.
             u32SnValue = CInt("&H" & txtSn.Text) + snoffset
-            Call BHDrv_PutInt24(u32SnValue, 20, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutInt24(u32SnValue, PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1)
 
             '传感器量程下限，SensorZero
-            Call BHDrv_PutFloat(Single.Parse(txtSensorLow.Text), 197, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtSensorLow.Text), PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
             '传感器量程上限，Span
-            Call BHDrv_PutFloat(Single.Parse(txtSensorUp.Text), 201, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtSensorUp.Text), PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
         Catch ex As Exception
             MsgBox("参数输入有误！", MsgBoxStyle.Exclamation, "警告")
             Return False
@@ -103,12 +103,12 @@ Public Class frmPress_Sens_Init
     Private Function Write_Sensor_Init(ByVal addr As Byte) As Boolean
         ' Bytes 0 to 22 hold five floats at 0, 4, 8, 12 and 16 and the 24-bit serial at 20, as
         ' filled by Import_Init_Data.
-        If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 0, 23) = False Then
+        If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, PRESS_EEPROM.DAMP, 23) = False Then
             Return False
         End If
 
         ' Eight bytes hold the two sensor limit floats at 197 and 201.
-        If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 197, 8) = False Then
+        If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, PRESS_EEPROM.SENSOR_LOW, 8) = False Then
             Return False
         End If
         '执行宏

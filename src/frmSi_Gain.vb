@@ -26,7 +26,7 @@ Public Class frmSi_Gain
         Try
             ' Offset 197 and length 12 span the bytes read back later: floats at 197 and 201, and
             ' the gain byte at 207.
-            If m_cHartComms.Cmd_130_P(addr, 197, 12) Then
+            If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SENSOR_LOW, 12) Then
                 ' The grid is updated only on a successful reply and only on the UI thread. A
                 ' failed board keeps its blank row, and the chain still advances.
                 Me.Invoke(delPrc, addr)
@@ -56,12 +56,12 @@ Public Class frmSi_Gain
 
     Private Sub Get_Read_Sens_Info_Result(ByVal addr As Byte)
         Try
-            Dim fLow As Single = HartDLL.BHDrv_PickFloat(197, m_Device_Param(addr).EEPROM(0), 1)
-            Dim fHigh As Single = HartDLL.BHDrv_PickFloat(201, m_Device_Param(addr).EEPROM(0), 1)
+            Dim fLow As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
+            Dim fHigh As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
 
             Dim byTmp As Byte
 
-            byTmp = m_Device_Param(addr).EEPROM(207)
+            byTmp = m_Device_Param(addr).EEPROM(PRESS_EEPROM.SI_GAIN)
 
             Dgv1.Rows(addr).Cells(1).Value = fLow
             Dgv1.Rows(addr).Cells(2).Value = fHigh
@@ -78,17 +78,17 @@ Public Class frmSi_Gain
 
 
     Private Sub Write_Gain(ByVal addr As Byte, ByVal gain As Byte)
-        Dim byOld As Byte = m_Device_Param(addr).EEPROM(207)
+        Dim byOld As Byte = m_Device_Param(addr).EEPROM(PRESS_EEPROM.SI_GAIN)
         ' The cached EEPROM copy changes first because Cmd_129_P sends byte 207 out of that
         ' buffer. A failed write puts the old gain back in it and in the grid.
-        m_Device_Param(addr).EEPROM(207) = CByte(gain)
+        m_Device_Param(addr).EEPROM(PRESS_EEPROM.SI_GAIN) = CByte(gain)
         Try
-            If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, 207, 1) Then Exit Sub
+            If m_cHartComms.Cmd_129_P(addr, m_Device_Param(addr).EEPROM, PRESS_EEPROM.SI_GAIN, 1) Then Exit Sub
             MsgBox("写增益失败！", MsgBoxStyle.Exclamation, "警告")
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Exclamation, "异常")
         End Try
-        m_Device_Param(addr).EEPROM(207) = byOld
+        m_Device_Param(addr).EEPROM(PRESS_EEPROM.SI_GAIN) = byOld
         Get_Read_Sens_Info_Result(addr)
     End Sub
 
@@ -275,10 +275,10 @@ Public Class frmSi_Gain
                 ' Only values 0 to 7 have a list entry, so other values show blank. Showing the
                 ' stored gain is no choice of the user's, so it writes nothing.
                 RemoveHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Gain_SelectedIndexChanged
-                If m_Device_Param(rowIdx).EEPROM(207) > 7 Then
+                If m_Device_Param(rowIdx).EEPROM(PRESS_EEPROM.SI_GAIN) > 7 Then
                     cmb_Gain.Text = Nothing
                 Else
-                    cmb_Gain.SelectedIndex = m_Device_Param(rowIdx).EEPROM(207)
+                    cmb_Gain.SelectedIndex = m_Device_Param(rowIdx).EEPROM(PRESS_EEPROM.SI_GAIN)
                 End If
                 AddHandler cmb_Gain.SelectedIndexChanged, AddressOf cmb_Gain_SelectedIndexChanged
 

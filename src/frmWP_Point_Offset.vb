@@ -36,15 +36,15 @@ Public Class frmWP_Point_Offset
             Disp_Percent(2, 3)
 
             '读取显示小数位
-            If (m_cHartComms.Cmd_130_P(addr, 206, 1)) Then
-                cbPoint.Text = m_Device_Param(addr).EEPROM(206)
+            If (m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.DISP_POINT, 1)) Then
+                cbPoint.Text = m_Device_Param(addr).EEPROM(PRESS_EEPROM.DISP_POINT)
                 Disp_Percent(3, 3)
 
                 '读取设备零点迁移值
-                If (m_cHartComms.Cmd_130_P(addr, 16, 4)) Then
+                If (m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.ZERO_OFFSET, 4)) Then
                     ' Offset 16 and length 4 must match the Cmd_130_P read here and the Cmd_129_P
                     ' write in btSet_Offset_Click.
-                    txtZeroOffset.Text = HartDLL.BHDrv_PickFloat(16, m_Device_Param(addr).EEPROM(0), 1).ToString("0.00#####")
+                    txtZeroOffset.Text = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), 1).ToString("0.00#####")
                 Else
                     MsgBox("读设备零点迁移值失败！", vbExclamation, "警告")
                 End If
@@ -86,8 +86,8 @@ Public Class frmWP_Point_Offset
         Disp_Percent(1, 1)
 
         '设置写保护选项
-        m_Device_Param(CurrentAddress).EEPROM(224) = wp
-        If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, 224, 1)) Then
+        m_Device_Param(CurrentAddress).EEPROM(PRESS_EEPROM.WRITE_PROTECTION) = wp
+        If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, PRESS_EEPROM.WRITE_PROTECTION, 1)) Then
             MsgBox("设置写保护选项失败!", vbExclamation, "警告")
         End If
 
@@ -106,9 +106,9 @@ Public Class frmWP_Point_Offset
         Disp_Percent(1, 1)
 
         '设置显示小数位
-        m_Device_Param(CurrentAddress).EEPROM(206) = cbPoint.Text
+        m_Device_Param(CurrentAddress).EEPROM(PRESS_EEPROM.DISP_POINT) = cbPoint.Text
 
-        If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, 206, 1)) Then
+        If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, PRESS_EEPROM.DISP_POINT, 1)) Then
             MsgBox("设置小数位失败!", vbExclamation, "警告")
         End If
 
@@ -134,9 +134,9 @@ Public Class frmWP_Point_Offset
             Disp_Percent(1, 1)
 
             '设置偏移值
-            HartDLL.BHDrv_PutFloat(fZeroOffset, 16, m_Device_Param(CurrentAddress).EEPROM(0), 1)
+            HartDLL.BHDrv_PutFloat(fZeroOffset, PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(CurrentAddress).EEPROM(0), 1)
 
-            If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, 16, 4)) Then
+            If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, PRESS_EEPROM.ZERO_OFFSET, 4)) Then
                 MsgBox("设置零点偏移值失败!", vbExclamation, "警告")
             End If
 
