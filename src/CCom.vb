@@ -875,11 +875,11 @@ Public Class CCom
             ' Values are stored only for byDevId 3 and 2. Any other device still returns True and
             ' leaves the previous values in place.
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 3 '智能温度
+                Case JALLEREN_MFR_TYPE.SI '智能温度
                     m_Device_Param(shtAddr).fPV_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
                     '副显示信息解析
                     m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
-                Case 2 '智能线性
+                Case JALLEREN_MFR_TYPE.CAP '智能线性
                     m_Device_Param(shtAddr).fPV_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
                     '副显示信息解析
                     m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
@@ -894,7 +894,7 @@ Public Class CCom
             ' Only byDevId 1 stores the sensor type. Other devices return True with strTemp_Type
             ' unchanged.
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 1 '智能温度
+                Case JALLEREN_MFR_TYPE.TEMP '智能温度
                     '读取的输入传感器类型显示。
                     m_Device_Param(shtAddr).strTemp_Type = Get_Temp_SensorType(m_Device_Confirmation(shtAddr).aby_Data(0))
             End Select
@@ -907,7 +907,7 @@ Public Class CCom
     Public Function Cmd_132_P(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 132, m_abyData, 0, 16) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 2 '应用测量
+                Case JALLEREN_MFR_TYPE.CAP '应用测量
                     m_Device_Param(shtAddr).Cap_State = HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '状态字
                     m_Device_Param(shtAddr).Cap_CH = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '高电压
                     m_Device_Param(shtAddr).Cap_CL = HartDLL.BHDrv_PickFloat(8, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '低电压
@@ -923,11 +923,11 @@ Public Class CCom
     Public Function Cmd_133_P(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 133, m_abyData, 0, 8) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 3 '智能温度
+                Case JALLEREN_MFR_TYPE.SI '智能温度
                     m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
                     '副显示信息解析
                     m_Device_Param(shtAddr).fSVCode = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
-                Case 2 '智能线性
+                Case JALLEREN_MFR_TYPE.CAP '智能线性
                     m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
                     '副显示信息解析
                     m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
@@ -942,7 +942,7 @@ Public Class CCom
     Public Function Cmd_133_T(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 133, m_abyData, 0, 4) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 1 '智能温度
+                Case JALLEREN_MFR_TYPE.TEMP '智能温度
                     m_Device_Param(shtAddr).fTempWireRes = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
             End Select
             Return True
@@ -954,7 +954,7 @@ Public Class CCom
     Public Function Cmd_135_P(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 135, m_abyData, 0, 4) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 2 '应用测量
+                Case JALLEREN_MFR_TYPE.CAP '应用测量
                     m_Device_Param(shtAddr).fUser_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
             End Select
             Return True
@@ -976,7 +976,7 @@ Public Class CCom
     Public Function Cmd_136_T(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 136, m_abyData, 0, 1) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 1 '智能温度
+                Case JALLEREN_MFR_TYPE.TEMP '智能温度
                     m_Device_Param(shtAddr).bytTempColdOnOff = m_Device_Confirmation(shtAddr).aby_Data(0)
             End Select
             Return True

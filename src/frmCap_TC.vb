@@ -14,9 +14,9 @@ Public Class frmCap_TC
             ' Type 3 shows the raw temperature code and type 2 the temperature value. Other types
             ' leave the title unchanged.
             Select Case m_Device_Connection(addr).byDevId
-                Case 3
+                Case JALLEREN_MFR_TYPE.SI
                     Me.Text = "温度补偿----[地址：" & addr.ToString & "]压力AD值：" & dev.fPVCode.ToString("#") & "；温度AD值：" & dev.fSVCode.ToString("#")
-                Case 2
+                Case JALLEREN_MFR_TYPE.CAP
                     Me.Text = "温度补偿----[地址：" & addr.ToString & "]压力AD值：" & dev.fPVCode.ToString("0.00000#") & "；温度值：" & dev.fSV.ToString("0.00") & "℃"
             End Select
         Else
@@ -386,7 +386,7 @@ Public Class frmCap_TC
     End Sub
     Private Sub ImportTempValue(ByVal dAddress As Byte)          '采集温度对应的压力AD值 
         Dim Count As Byte = CType(cmbCount.Text, Byte)
-        Dim fTemp As Single = If(m_Device_Connection(dAddress).byDevId = 3, m_Device_Param(dAddress).fSVCode, m_Device_Param(dAddress).fSV)
+        Dim fTemp As Single = If(m_Device_Connection(dAddress).byDevId = JALLEREN_MFR_TYPE.SI, m_Device_Param(dAddress).fSVCode, m_Device_Param(dAddress).fSV)
         Select Case cmbTemp.Text
             Case "低温"
                 ' Every point overwrites Tadc(Count), but the fit and the display read only index

@@ -171,7 +171,7 @@ Partial Public Class frmMain
         ' from 0 to 255.
         Polled_Address = DeviceList.SelectedNode.Tag
 
-        If m_cHartComms.Cmd_138(Polled_Address, &H5A) Then
+        If m_cHartComms.Cmd_138(Polled_Address, Backup_Recovery.Backup) Then
             MsgBox("备份成功！", MsgBoxStyle.Information, "提示")
         Else
             MsgBox("备份失败！", MsgBoxStyle.Exclamation, "提示")
@@ -191,7 +191,7 @@ Partial Public Class frmMain
 
         Polled_Address = DeviceList.SelectedNode.Tag
 
-        If m_cHartComms.Cmd_138(Polled_Address, &HA5) Then
+        If m_cHartComms.Cmd_138(Polled_Address, Backup_Recovery.Recovery) Then
             MsgBox("恢复出厂值成功！", MsgBoxStyle.Information, "提示")
         Else
             MsgBox("恢复出厂值失败！", MsgBoxStyle.Exclamation, "提示")

@@ -128,23 +128,23 @@ Partial Public Class frmMain
         ' their own icon and menu. Every other device gets icon 10 and the universal menu.
         If (m_Device_Connection(shtAddr).byManuId And 63) = 0 Then
             Select Case m_Device_Connection(shtAddr).byDevId
-                Case 1
+                Case JALLEREN_MFR_TYPE.TEMP
                     snode.ImageIndex = 1
                     snode.SelectedImageIndex = 1
                     snode.ContextMenuStrip = ctMenuHart_JALLEREN_TEMP
-                Case 2
+                Case JALLEREN_MFR_TYPE.CAP
                     snode.ImageIndex = 2
                     snode.SelectedImageIndex = 2
                     snode.ContextMenuStrip = ctMenuHart_JALLEREN_Cap_Press
-                Case 3
+                Case JALLEREN_MFR_TYPE.SI
                     snode.ImageIndex = 3
                     snode.SelectedImageIndex = 3
                     snode.ContextMenuStrip = ctMenuHart_JALLEREN_Si_Press
-                Case 4
+                Case JALLEREN_MFR_TYPE.HP
                     snode.ImageIndex = 4
                     snode.SelectedImageIndex = 4
                     snode.ContextMenuStrip = ctMenuHart_JALLEREN_HP
-                Case 5
+                Case JALLEREN_MFR_TYPE.MV
                     snode.ImageIndex = 5
                     snode.SelectedImageIndex = 5
                     snode.ContextMenuStrip = ctMenuHart_JALLEREN_MV
@@ -481,7 +481,7 @@ Partial Public Class frmMain
         Call Disp_Percent(1, 1)
         ' Tag holds the address as a string and is converted to Byte on assignment.
         Short_Addr = DeviceList.SelectedNode.Tag
-        If m_cHartComms.Cmd_138(Short_Addr, &H5A) Then
+        If m_cHartComms.Cmd_138(Short_Addr, Backup_Recovery.Backup) Then
             MsgBox("备份成功！", MsgBoxStyle.Information, "提示")
         Else
             MsgBox("备份失败！", MsgBoxStyle.Exclamation, "提示")
@@ -496,7 +496,7 @@ Partial Public Class frmMain
         Me.Refresh()
         Call Disp_Percent(1, 1)
         Short_Addr = DeviceList.SelectedNode.Tag
-        If m_cHartComms.Cmd_138(Short_Addr, &HA5) Then
+        If m_cHartComms.Cmd_138(Short_Addr, Backup_Recovery.Recovery) Then
             MsgBox("恢复出厂值成功！", MsgBoxStyle.Information, "提示")
         Else
             MsgBox("恢复出厂值失败！", MsgBoxStyle.Exclamation, "提示")

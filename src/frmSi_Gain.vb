@@ -328,7 +328,7 @@ Public Class frmSi_Gain
             For X As Byte = Cycle_Count To 15
                 ' Polling continues only while some board at or after Cycle_Count is online with
                 ' byDevId 3.
-                If m_Device_Param(X).OnlineFlag AndAlso (m_Device_Connection(X).byDevId = 3) Then
+                If m_Device_Param(X).OnlineFlag AndAlso (m_Device_Connection(X).byDevId = JALLEREN_MFR_TYPE.SI) Then
                     Cycle_Count = X
                     wrkReadCode.RunWorkerAsync()
                     Exit Sub
