@@ -5,14 +5,14 @@ Imports System.Text
 
 Public Class CCom
 
-    Private m_hDrv As Integer = -1
+    Private m_hDrv As Integer = HartDLL.INVALID_DRV_HANDLE
     Private m_usActualPort As UShort
     Private m_strConnection As HartDLL.T_strConnection
     Private m_strConfirmation As HartDLL.T_strConfirmation
     Private m_byAddress As Byte = 0
-    Private m_hService As Integer = -1
+    Private m_hService As Integer = HartDLL.INVALID_SRV_HANDLE
     Private m_bConnected As Boolean = False
-    Private m_hCyclicService As Integer = -1
+    Private m_hCyclicService As Integer = HartDLL.INVALID_SRV_HANDLE
     ''' <summary>
     ''' All commands share this single request buffer. One command must finish before the next one
     ''' fills it, or the request bytes get mixed.
@@ -286,19 +286,19 @@ Public Class CCom
             ' Only a change of number does anything. Re-assigning the port that just failed to
             ' open does not retry it.
             If (nComPortNum <> m_iComPort) Then
-                If (m_hDrv <> -1) Then
+                If (m_hDrv <> HartDLL.INVALID_DRV_HANDLE) Then
                     ' The old channel is closed before a new one opens, so at most one driver
                     ' handle is held.
                     Call HartDLL.BHDrv_CloseChannel(m_hDrv)
                 End If
-                m_hDrv = -1
+                m_hDrv = HartDLL.INVALID_DRV_HANDLE
                 m_iComPort = nComPortNum
                 ' COM_NONE (0) means no port: the handle stays -1 and nothing is opened.
                 If (m_iComPort = COM_NONE) Then
                     m_iComPortStatus = COM_NONE
                 Else
                     m_hDrv = HartDLL.BHDrv_OpenChannel(CType(m_iComPort, System.UInt16))
-                    If m_hDrv <> -1 Then
+                    If m_hDrv <> HartDLL.INVALID_DRV_HANDLE Then
                         ' The configuration is read, changed and written back, so the driver's
                         ' other settings are kept and only usAddTimeOut changes.
                         HartDLL.BHDrv_GetConfiguration(m_hDrv, strConfig)
@@ -410,7 +410,7 @@ Public Class CCom
     End Sub
 
     Public Sub Terminate()
-        If (m_hDrv <> -1) Then
+        If (m_hDrv <> HartDLL.INVALID_DRV_HANDLE) Then
             HartDLL.BHDrv_CloseChannel(m_hDrv)
         End If
         Return
@@ -423,7 +423,7 @@ Public Class CCom
         Dim nPort As UInt16 = m_cHartComms.ComPort
         Disconnect()
         Call Comm_Connect(nPort)
-        If m_hDrv = -1 Then
+        If m_hDrv = HartDLL.INVALID_DRV_HANDLE Then
             Return False ' Can not open ComPort
         End If
         If (m_iComPortStatus <> COM_OK) Then
@@ -433,11 +433,11 @@ Public Class CCom
         ' Status becomes COM_CONNECTED only when the fetched connection reports byError 5.
         ' HandleCommand sends only in that state.
         m_hService = HartDLL.BHDrv_ConnectByAddr(m_hDrv, shtAddr, 1, 2)
-        If (m_hService = -1) Then
+        If (m_hService = HartDLL.INVALID_SRV_HANDLE) Then
             m_iLastError = ERR_SERVICE_REJECTED
         Else
             Call HartDLL.BHDrv_FetchConnection(m_hService, m_Device_Connection(shtAddr))
-            If m_Device_Connection(shtAddr).byError <> 5 Then
+            If m_Device_Connection(shtAddr).byError <> HartDLL.SRV_SUCCESSFUL Then
                 m_iLastError = ERR_CONNECTION_FAILED
             Else
                 m_iComPortStatus = COM_CONNECTED
@@ -461,8 +461,8 @@ Public Class CCom
     Public Function Cmd_2(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 2, m_abyData, 0, 8) = True Then
             ' The current float is at bytes 0 to 3 and the percent float at 4 to 7, hence 8 bytes.
-            m_Device_Param(shtAddr).fPV_Current = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
-            m_Device_Param(shtAddr).fPV_Percent = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).fPV_Current = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
+            m_Device_Param(shtAddr).fPV_Percent = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False
@@ -473,11 +473,11 @@ Public Class CCom
         If HandleCommand(shtAddr, 3, m_abyData, 0, 14) = True Then
             ' Reply layout: loop current float at 0, PV unit code at 4, PV float at 5 to 8, SV
             ' unit at 9, SV float at 10 to 13, hence the 14-byte minimum.
-            m_Device_Param(shtAddr).fPV_Current = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).fPV_Current = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             m_Device_Param(shtAddr).strPV_Unit = Get_Unit_Name(m_Device_Confirmation(shtAddr).aby_Data(4))
-            m_Device_Param(shtAddr).fPV = HartDLL.BHDrv_PickFloat(5, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).fPV = HartDLL.BHDrv_PickFloat(5, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             m_Device_Param(shtAddr).strSV_Unit = Get_Unit_Name(m_Device_Confirmation(shtAddr).aby_Data(9))
-            m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(10, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(10, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False
@@ -536,11 +536,11 @@ Public Class CCom
         If HandleCommand(shtAddr, 14, m_abyData, 0, 16) = True Then
             ' The three-byte serial is shown as six hex digits. The unit follows at byte 3 and
             ' floats at 4, 8 and 12, 16 bytes in all.
-            m_Device_Param(shtAddr).strPV_SensSn = HartDLL.BHDrv_PickInt24(0, m_Device_Confirmation(shtAddr).aby_Data(0), 1).ToString("X6") '序列号
+            m_Device_Param(shtAddr).strPV_SensSn = HartDLL.BHDrv_PickInt24(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.LSB_FIRST).ToString("X6") '序列号
             m_Device_Param(shtAddr).strPV_SensUnit = Get_Unit_Name(m_Device_Confirmation(shtAddr).aby_Data(3))  'PV_Unit
-            m_Device_Param(shtAddr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
-            m_Device_Param(shtAddr).fPV_SensLower = HartDLL.BHDrv_PickFloat(8, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
-            m_Device_Param(shtAddr).fPV_SensMin = HartDLL.BHDrv_PickFloat(12, m_Device_Confirmation(shtAddr).aby_Data(0), 0)            
+            m_Device_Param(shtAddr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
+            m_Device_Param(shtAddr).fPV_SensLower = HartDLL.BHDrv_PickFloat(8, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
+            m_Device_Param(shtAddr).fPV_SensMin = HartDLL.BHDrv_PickFloat(12, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)            
             Return True
         End If
         Return False
@@ -571,9 +571,9 @@ Public Class CCom
             End Select
 
             m_Device_Param(shtAddr).strPV_Unit = Get_Unit_Name(m_Device_Confirmation(shtAddr).aby_Data(2)) '工程单位
-            m_Device_Param(shtAddr).fPV_Upper = HartDLL.BHDrv_PickFloat(3, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '上量程
-            m_Device_Param(shtAddr).fPV_Lower = HartDLL.BHDrv_PickFloat(7, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '下量程
-            m_Device_Param(shtAddr).fPV_Damp = HartDLL.BHDrv_PickFloat(11, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '阻尼
+            m_Device_Param(shtAddr).fPV_Upper = HartDLL.BHDrv_PickFloat(3, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '上量程
+            m_Device_Param(shtAddr).fPV_Lower = HartDLL.BHDrv_PickFloat(7, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '下量程
+            m_Device_Param(shtAddr).fPV_Damp = HartDLL.BHDrv_PickFloat(11, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '阻尼
 
             Select Case (m_Device_Confirmation(shtAddr).aby_Data(15)) '写保护状态
                 Case WRITE_PROTECT_ID
@@ -599,7 +599,7 @@ Public Class CCom
     '【CMD16】最终组装号
     Public Function Cmd_16(ByVal shtAddr As Byte) As Boolean
         If HandleCommand(shtAddr, 16, m_abyData, 0, 3) = True Then
-            m_Device_Param(shtAddr).lFinalAssemblyNumber = HartDLL.BHDrv_PickInt24(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).lFinalAssemblyNumber = HartDLL.BHDrv_PickInt24(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False
@@ -653,9 +653,9 @@ Public Class CCom
 
     '【CMD19】写最终组装号
     Public Function Cmd_19(ByVal shtAddr As Byte, ByVal lfa As UInteger) As Boolean
-        HartDLL.BHDrv_PutInt24(lfa, 0, m_abyData(0), 0)
+        HartDLL.BHDrv_PutInt24(lfa, 0, m_abyData(0), HartDLL.MSB_FIRST)
         If (HandleCommand(shtAddr, 19, m_abyData, 3, 3) = True) Then
-            m_Device_Param(shtAddr).lFinalAssemblyNumber = HartDLL.BHDrv_PickInt24(0, m_abyData(0), 0)
+            m_Device_Param(shtAddr).lFinalAssemblyNumber = HartDLL.BHDrv_PickInt24(0, m_abyData(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False
@@ -663,10 +663,10 @@ Public Class CCom
 
     '【CMD34】写阻尼值
     Public Function Cmd_34(ByVal shtAddr As Byte, ByVal fDamp As Single) As Boolean
-        HartDLL.BHDrv_PutFloat(fDamp, 0, m_abyData(0), 0)
+        HartDLL.BHDrv_PutFloat(fDamp, 0, m_abyData(0), HartDLL.MSB_FIRST)
         If (HandleCommand(shtAddr, 34, m_abyData, 4, 4) = True) Then
             '读一遍看是不是对的
-            m_Device_Param(shtAddr).fPV_Damp = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).fPV_Damp = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False
@@ -679,13 +679,13 @@ Public Class CCom
         ' Request layout: unit code at 0, upper range float at 1 to 4, lower range float at 5 to
         ' 8, 9 bytes in all. An unknown unit string sends &HFF.
         m_abyData(0) = Get_Unit_Code(pvUnitStr)
-        HartDLL.BHDrv_PutFloat(lower, 5, m_abyData(0), 0)
-        HartDLL.BHDrv_PutFloat(upper, 1, m_abyData(0), 0)
+        HartDLL.BHDrv_PutFloat(lower, 5, m_abyData(0), HartDLL.MSB_FIRST)
+        HartDLL.BHDrv_PutFloat(upper, 1, m_abyData(0), HartDLL.MSB_FIRST)
         If (HandleCommand(shtAddr, 35, m_abyData, 9, 9) = True) Then
             '读一遍看看是不是对的
             m_Device_Param(shtAddr).strPV_Unit = Get_Unit_Name(m_Device_Confirmation(shtAddr).aby_Data(0))
-            m_Device_Param(shtAddr).fPV_Upper = HartDLL.BHDrv_PickFloat(1, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
-            m_Device_Param(shtAddr).fPV_Lower = HartDLL.BHDrv_PickFloat(5, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+            m_Device_Param(shtAddr).fPV_Upper = HartDLL.BHDrv_PickFloat(1, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
+            m_Device_Param(shtAddr).fPV_Lower = HartDLL.BHDrv_PickFloat(5, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False
@@ -709,7 +709,7 @@ Public Class CCom
 
     '【CMD40】设置固定电流模式
     Public Function Cmd_40(ByVal shtAddr As Byte, ByVal FixCurrent As Single) As Boolean
-        HartDLL.BHDrv_PutFloat(FixCurrent, 0, m_abyData(0), 0)
+        HartDLL.BHDrv_PutFloat(FixCurrent, 0, m_abyData(0), HartDLL.MSB_FIRST)
         ' A four-byte float request, with no reply data required.
         If HandleCommand(shtAddr, 40, m_abyData, 4, 0) = True Then
             Return True
@@ -747,7 +747,7 @@ Public Class CCom
     '【CMD45】校准变送器零点
     'CalDACZero:DAC校准值转换得到的电流值
     Public Function Cmd_45(ByVal shtAddr As Byte, ByVal CalDACZero As Single) As Boolean
-        HartDLL.BHDrv_PutFloat(CalDACZero, 0, m_abyData(0), 0)
+        HartDLL.BHDrv_PutFloat(CalDACZero, 0, m_abyData(0), HartDLL.MSB_FIRST)
         If HandleCommand(shtAddr, 45, m_abyData, 4, 0) = True Then
             Return True
         End If
@@ -756,7 +756,7 @@ Public Class CCom
 
     '【CMD46】校准变送器增益
     Public Function Cmd_46(ByVal shtAddr As Byte, ByVal CalDACGain As Single) As Boolean
-        HartDLL.BHDrv_PutFloat(CalDACGain, 0, m_abyData(0), 0)
+        HartDLL.BHDrv_PutFloat(CalDACGain, 0, m_abyData(0), HartDLL.MSB_FIRST)
         If HandleCommand(shtAddr, 46, m_abyData, 4, 0) = True Then
             Return True
         End If
@@ -830,7 +830,7 @@ Public Class CCom
         ' caller must pick the one that matches the connected device.
         If HandleCommand(shtAddr, 129, m_abyData, 0, 4) = True Then
             ' A Single holds integers exactly only up to 16,777,216, so larger codes are rounded.
-            m_Device_Param(shtAddr).fPVCode = CType(HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0), Single)
+            m_Device_Param(shtAddr).fPVCode = CType(HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST), Single)
             Return True
         End If
         Return False
@@ -876,13 +876,13 @@ Public Class CCom
             ' leaves the previous values in place.
             Select Case m_Device_Connection(shtAddr).byDevId
                 Case JALLEREN_MFR_TYPE.SI '智能温度
-                    m_Device_Param(shtAddr).fPV_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fPV_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
                     '副显示信息解析
-                    m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
                 Case JALLEREN_MFR_TYPE.CAP '智能线性
-                    m_Device_Param(shtAddr).fPV_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fPV_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
                     '副显示信息解析
-                    m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             End Select
             Return True
         End If
@@ -908,11 +908,11 @@ Public Class CCom
         If HandleCommand(shtAddr, 132, m_abyData, 0, 16) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
                 Case JALLEREN_MFR_TYPE.CAP '应用测量
-                    m_Device_Param(shtAddr).Cap_State = HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '状态字
-                    m_Device_Param(shtAddr).Cap_CH = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '高电压
-                    m_Device_Param(shtAddr).Cap_CL = HartDLL.BHDrv_PickFloat(8, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '低电压
+                    m_Device_Param(shtAddr).Cap_State = HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '状态字
+                    m_Device_Param(shtAddr).Cap_CH = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '高电压
+                    m_Device_Param(shtAddr).Cap_CL = HartDLL.BHDrv_PickFloat(8, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '低电压
                     '副显示信息解析
-                    m_Device_Param(shtAddr).fSVCode = HartDLL.BHDrv_PickFloat(12, m_Device_Confirmation(shtAddr).aby_Data(0), 0) '副显示传感器代码
+                    m_Device_Param(shtAddr).fSVCode = HartDLL.BHDrv_PickFloat(12, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST) '副显示传感器代码
             End Select
             Return True
         End If
@@ -924,13 +924,13 @@ Public Class CCom
         If HandleCommand(shtAddr, 133, m_abyData, 0, 8) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
                 Case JALLEREN_MFR_TYPE.SI '智能温度
-                    m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
                     '副显示信息解析
-                    m_Device_Param(shtAddr).fSVCode = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fSVCode = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
                 Case JALLEREN_MFR_TYPE.CAP '智能线性
-                    m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
                     '副显示信息解析
-                    m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fSV = HartDLL.BHDrv_PickFloat(4, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             End Select
             Return True
         End If
@@ -943,7 +943,7 @@ Public Class CCom
         If HandleCommand(shtAddr, 133, m_abyData, 0, 4) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
                 Case JALLEREN_MFR_TYPE.TEMP '智能温度
-                    m_Device_Param(shtAddr).fTempWireRes = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fTempWireRes = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             End Select
             Return True
         End If
@@ -955,7 +955,7 @@ Public Class CCom
         If HandleCommand(shtAddr, 135, m_abyData, 0, 4) = True Then
             Select Case m_Device_Connection(shtAddr).byDevId
                 Case JALLEREN_MFR_TYPE.CAP '应用测量
-                    m_Device_Param(shtAddr).fUser_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), 0)
+                    m_Device_Param(shtAddr).fUser_Linear_AD = HartDLL.BHDrv_PickFloat(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             End Select
             Return True
         End If
@@ -1232,7 +1232,7 @@ Public Class CCom
     Private Function HandleCommand(ByVal shtAddr As Byte, ByVal byCmd As Byte, ByVal byData As Byte(), ByVal byReqLen As Byte, ByVal byRequiredRspLen As Byte)
         Dim hService As Integer
 
-        If hService = -1 Then
+        If hService = HartDLL.INVALID_SRV_HANDLE Then
             Return False
         End If
         If (m_iComPortStatus = COM_CONNECTED) Then
@@ -1240,13 +1240,13 @@ Public Class CCom
             ' The request is read from m_abyData, not from byData, so each Cmd_ routine fills
             ' m_abyData before calling here. The first byReqLen bytes are sent to the unique ID
             ' stored for shtAddr.
-            hService = HartDLL.BHDrv_DoCommand(m_hDrv, byCmd, 1, m_abyData(0), byReqLen, 0, m_Device_Connection(shtAddr).abyUniqueID(0))
-            If hService <> -1 Then
+            hService = HartDLL.BHDrv_DoCommand(m_hDrv, byCmd, HartDLL.DRV_WAIT, m_abyData(0), byReqLen, 0, m_Device_Connection(shtAddr).abyUniqueID(0))
+            If hService <> HartDLL.INVALID_SRV_HANDLE Then
 
                 HartDLL.BHDrv_FetchConfirmation(hService, m_Device_Confirmation(shtAddr))
                 ' Success needs two things: byError of 5, and at least byRequiredRspLen reply
                 ' bytes. A shorter reply sets ERR_TOO_FEW_DATA_BYTES and returns False.
-                If (m_Device_Confirmation(shtAddr).byError = 5) Then
+                If (m_Device_Confirmation(shtAddr).byError = HartDLL.SRV_SUCCESSFUL) Then
                     If (m_Device_Confirmation(shtAddr).byDataLen >= byRequiredRspLen) Then
                         Return True
                     Else
@@ -1268,10 +1268,10 @@ Public Class CCom
             ' Cmd_0 returns True only once COM_CONNECTED is reached; the status is checked again
             ' all the same.
             If (m_iComPortStatus = COM_CONNECTED) Then
-                hService = HartDLL.BHDrv_DoCommand(m_hDrv, byCmd, 1, m_abyData(0), byReqLen, 0, m_Device_Connection(shtAddr).abyUniqueID(0))
-                If (hService <> -1) Then
+                hService = HartDLL.BHDrv_DoCommand(m_hDrv, byCmd, HartDLL.DRV_WAIT, m_abyData(0), byReqLen, 0, m_Device_Connection(shtAddr).abyUniqueID(0))
+                If (hService <> HartDLL.INVALID_SRV_HANDLE) Then
                     HartDLL.BHDrv_FetchConfirmation(hService, m_Device_Confirmation(shtAddr))
-                    If (m_Device_Confirmation(shtAddr).byError = 5) Then
+                    If (m_Device_Confirmation(shtAddr).byError = HartDLL.SRV_SUCCESSFUL) Then
                         If (m_Device_Confirmation(shtAddr).byDataLen >= byRequiredRspLen) Then
                             Return True
                         Else

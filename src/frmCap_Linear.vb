@@ -78,9 +78,9 @@ Public Class frmCap_Linear
             addr = item
             ' The sensor limits are two floats at 197 and 201, the serial number three bytes at 20.
             If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SENSOR_LOW, 8) AndAlso m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SN, 3) Then
-                m_Device_Param(addr).fPV_SensLower = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
-                m_Device_Param(addr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
-                m_Device_Param(addr).strPV_SensSn = HartDLL.BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
+                m_Device_Param(addr).fPV_SensLower = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
+                m_Device_Param(addr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
+                m_Device_Param(addr).strPV_SensSn = HartDLL.BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST).ToString("X6")
             Else
                 strError &= "读取[地址" & addr.ToString & "]传感器信息失败！" & vbCrLf
             End If

@@ -120,8 +120,8 @@ Public Class frmCap_TC
             If Not m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SENSOR_LOW, 8) Then
                 strError &= "读取[地址" & addr.ToString & "]传感器量程失败！" & vbCrLf
             Else
-                m_Device_Param(addr).fPV_SensLower = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
-                m_Device_Param(addr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
+                m_Device_Param(addr).fPV_SensLower = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
+                m_Device_Param(addr).fPV_SensUpper = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
                 ' This gives five evenly spaced set points. For example, limits 0 and 100 give 0,
                 ' 25, 50, 75 and 100.
                 Dim sp As Single = (m_Device_Param(addr).fPV_SensUpper - m_Device_Param(addr).fPV_SensLower) / 4
@@ -133,7 +133,7 @@ Public Class frmCap_TC
                     strError &= "读取[地址" & addr.ToString & "]传感器序列号失败！" & vbCrLf
                 Else
                     ' Three bytes at offset 20, shown as six hex digits.
-                    m_Device_Param(addr).strPV_SensSn = HartDLL.BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
+                    m_Device_Param(addr).strPV_SensSn = HartDLL.BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST).ToString("X6")
                 End If
             End If
         Next

@@ -25,7 +25,7 @@ Public Class frmDensity
         Disp_Percent(1, 1)
         If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.DENSITY, 4) Then
             ' "0.000###" keeps three to six decimals, so 1.5 shows as "1.500".
-            txtDensity.Text = BHDrv_PickFloat(PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), 1).ToString("0.000###")
+            txtDensity.Text = BHDrv_PickFloat(PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), LSB_FIRST).ToString("0.000###")
         Else
             MsgBox("读密度失败！", MsgBoxStyle.Exclamation, "警告")
         End If
@@ -47,7 +47,7 @@ Public Class frmDensity
         Else
             Try
                 Density = Single.Parse(txtDensity.Text)
-                BHDrv_PutFloat(Density, PRESS_EEPROM.DENSITY, m_Device_Param(CurrAddress).EEPROM(0), 1)
+                BHDrv_PutFloat(Density, PRESS_EEPROM.DENSITY, m_Device_Param(CurrAddress).EEPROM(0), LSB_FIRST)
                 GroupBox1.Enabled = False
                 Disp_Percent(1, 1)
                 ' The value is packed into the EEPROM buffer first, because this write command is

@@ -33,14 +33,14 @@ Public Class frmPress_Sens_Init
         ' to 22. The sensor limits are read only if this read succeeds.
         If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.DENSITY, 19) Then
             ' The "X6" format matches the six-character hex entry box.
-            txtSn.Text = BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1).ToString("X6")
-            txtZero.Text = BHDrv_PickFloat(PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), 1).ToString
-            txtSpan.Text = BHDrv_PickFloat(PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), 1).ToString
+            txtSn.Text = BHDrv_PickInt24(PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), LSB_FIRST).ToString("X6")
+            txtZero.Text = BHDrv_PickFloat(PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), LSB_FIRST).ToString
+            txtSpan.Text = BHDrv_PickFloat(PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), LSB_FIRST).ToString
             '设置进度指示
             Call Disp_Percent(2, 2)
             If m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.SENSOR_LOW, 19) Then
-                txtSensorLow.Text = BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1).ToString
-                txtSensorUp.Text = BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1).ToString
+                txtSensorLow.Text = BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), LSB_FIRST).ToString
+                txtSensorUp.Text = BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), LSB_FIRST).ToString
             Else
                 MsgBox("读传感器初始信息失败！", MsgBoxStyle.Exclamation, "警告")
             End If
@@ -70,27 +70,27 @@ Public Class frmPress_Sens_Init
         ' caller stops on False.
         Try
             '开关量输出模式
-            Call BHDrv_PutFloat(CSng(0.2), PRESS_EEPROM.DAMP, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(CSng(0.2), PRESS_EEPROM.DAMP, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '开关量输出模式
-            Call BHDrv_PutFloat(CSng(1.0), PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(CSng(1.0), PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '量程下限，Zero
-            Call BHDrv_PutFloat(Single.Parse(txtZero.Text), PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtZero.Text), PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '量程上限，Span
-            Call BHDrv_PutFloat(Single.Parse(txtSpan.Text), PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtSpan.Text), PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '回差
-            Call BHDrv_PutFloat(CSng(0.0), PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(CSng(0.0), PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
 
             '传感器序列号
             Dim u32SnValue As UInt64
             ' The serial is parsed as hex, then this device's offset is added, so offset 2 on
             ' "00A0F0" stores 0x00A0F2. Non-hex text throws here and is reported as bad input.
             u32SnValue = CInt("&H" & txtSn.Text) + snoffset
-            Call BHDrv_PutInt24(u32SnValue, PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutInt24(u32SnValue, PRESS_EEPROM.SN, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
 
             '传感器量程下限，SensorZero
-            Call BHDrv_PutFloat(Single.Parse(txtSensorLow.Text), PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtSensorLow.Text), PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '传感器量程上限，Span
-            Call BHDrv_PutFloat(Single.Parse(txtSensorUp.Text), PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
+            Call BHDrv_PutFloat(Single.Parse(txtSensorUp.Text), PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
         Catch ex As Exception
             MsgBox("参数输入有误！", MsgBoxStyle.Exclamation, "警告")
             Return False

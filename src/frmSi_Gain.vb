@@ -56,8 +56,8 @@ Public Class frmSi_Gain
 
     Private Sub Get_Read_Sens_Info_Result(ByVal addr As Byte)
         Try
-            Dim fLow As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), 1)
-            Dim fHigh As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), 1)
+            Dim fLow As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
+            Dim fHigh As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
 
             Dim byTmp As Byte
 

@@ -44,7 +44,7 @@ Public Class frmWP_Point_Offset
                 If (m_cHartComms.Cmd_130_P(addr, PRESS_EEPROM.ZERO_OFFSET, 4)) Then
                     ' Offset 16 and length 4 must match the Cmd_130_P read here and the Cmd_129_P
                     ' write in btSet_Offset_Click.
-                    txtZeroOffset.Text = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), 1).ToString("0.00#####")
+                    txtZeroOffset.Text = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST).ToString("0.00#####")
                 Else
                     MsgBox("读设备零点迁移值失败！", vbExclamation, "警告")
                 End If
@@ -134,7 +134,7 @@ Public Class frmWP_Point_Offset
             Disp_Percent(1, 1)
 
             '设置偏移值
-            HartDLL.BHDrv_PutFloat(fZeroOffset, PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(CurrentAddress).EEPROM(0), 1)
+            HartDLL.BHDrv_PutFloat(fZeroOffset, PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(CurrentAddress).EEPROM(0), HartDLL.LSB_FIRST)
 
             If Not (m_cHartComms.Cmd_129_P(CurrentAddress, m_Device_Param(CurrentAddress).EEPROM, PRESS_EEPROM.ZERO_OFFSET, 4)) Then
                 MsgBox("设置零点偏移值失败!", vbExclamation, "警告")
