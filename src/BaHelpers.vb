@@ -3,7 +3,6 @@ Public Class BaHelpers
     ''' Every comma is replaced, so "1,5" gives "1.5" but "1.234,5" gives "1.234.5". Nothing throws.
     ''' </summary>
     Public Shared Function CommaToPoint(ByVal sIn As String) As String
-        sIn = sIn.Replace(",", ".")
-        Return sIn
+        Return sIn.Replace(",", ".")
     End Function
 End Class

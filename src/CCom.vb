@@ -525,7 +525,7 @@ Public Class CCom
             m_Device_Param(shtAddr).strDescriptor = nDesc.ToString
             ' The date text is yyyyMMdd: the year is 1900 plus byte 20, the month is byte 19 and
             ' the day is byte 18, each zero-padded.
-            m_Device_Param(shtAddr).strDateStr = (1900 + CInt(m_Device_Confirmation(shtAddr).aby_Data(20))).ToString("0000") + m_Device_Confirmation(shtAddr).aby_Data(19).ToString("00") + m_Device_Confirmation(shtAddr).aby_Data(18).ToString("00")
+            m_Device_Param(shtAddr).strDateStr = (1900 + m_Device_Confirmation(shtAddr).aby_Data(20)).ToString("0000") + m_Device_Confirmation(shtAddr).aby_Data(19).ToString("00") + m_Device_Confirmation(shtAddr).aby_Data(18).ToString("00")
             Return True
         End If
         Return False
@@ -645,7 +645,7 @@ Public Class CCom
             m_Device_Param(shtAddr).strTag = sTag.ToString
             HartDLL.BHDrv_PickPackedASCII(sDesc, 16, 0, m_Device_Confirmation(shtAddr).aby_Data(6))
             m_Device_Param(shtAddr).strDescriptor = sDesc.ToString
-            m_Device_Param(shtAddr).strDateStr = (1900 + CInt(m_Device_Confirmation(shtAddr).aby_Data(20))).ToString("0000") + m_Device_Confirmation(shtAddr).aby_Data(19).ToString("00") + m_Device_Confirmation(shtAddr).aby_Data(18).ToString("00")
+            m_Device_Param(shtAddr).strDateStr = (1900 + m_Device_Confirmation(shtAddr).aby_Data(20)).ToString("0000") + m_Device_Confirmation(shtAddr).aby_Data(19).ToString("00") + m_Device_Confirmation(shtAddr).aby_Data(18).ToString("00")
             Return True
         End If
         Return False
@@ -830,7 +830,7 @@ Public Class CCom
         ' caller must pick the one that matches the connected device.
         If HandleCommand(shtAddr, 129, m_abyData, 0, 4) = True Then
             ' A Single holds integers exactly only up to 16,777,216, so larger codes are rounded.
-            m_Device_Param(shtAddr).fPVCode = CType(HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST), Single)
+            m_Device_Param(shtAddr).fPVCode = HartDLL.BHDrv_PickInt32(0, m_Device_Confirmation(shtAddr).aby_Data(0), HartDLL.MSB_FIRST)
             Return True
         End If
         Return False

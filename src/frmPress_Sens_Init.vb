@@ -70,15 +70,15 @@ Public Class frmPress_Sens_Init
         ' caller stops on False.
         Try
             '开关量输出模式
-            Call BHDrv_PutFloat(CSng(0.2), PRESS_EEPROM.DAMP, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
+            Call BHDrv_PutFloat(0.2F, PRESS_EEPROM.DAMP, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '开关量输出模式
-            Call BHDrv_PutFloat(CSng(1.0), PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
+            Call BHDrv_PutFloat(1.0F, PRESS_EEPROM.DENSITY, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '量程下限，Zero
             Call BHDrv_PutFloat(Single.Parse(txtZero.Text), PRESS_EEPROM.ZERO, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '量程上限，Span
             Call BHDrv_PutFloat(Single.Parse(txtSpan.Text), PRESS_EEPROM.SPAN, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
             '回差
-            Call BHDrv_PutFloat(CSng(0.0), PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
+            Call BHDrv_PutFloat(0.0F, PRESS_EEPROM.ZERO_OFFSET, m_Device_Param(addr).EEPROM(0), LSB_FIRST)
 
             '传感器序列号
             Dim u32SnValue As UInt64

@@ -39,9 +39,7 @@ Module mdDataBase
             End If
             Return CStr(dataSet.Tables(0).Rows(0).Item(0))
         Catch ex As Exception
-            Dim Returnstr As String
-            Returnstr = "Err"
-            Return Returnstr
+            Return "Err"
         End Try
     End Function
 

@@ -93,11 +93,9 @@ Module mdGlobal
     Public Const PPC4EX_WAIT As Integer = 30
 
     Public Function PortName_To_Num(ByVal PortName As String) As UInt16
-        Dim mystr As String
         ' For example, "COM3" becomes 3. Any name that is not "COM" followed by digits throws from
         ' Parse.
-        mystr = PortName.Replace("COM", "")
-        Return UInt16.Parse(mystr)
+        Return UInt16.Parse(PortName.Replace("COM", ""))
     End Function
 
     Private Sub ClearLastError()
@@ -121,8 +119,8 @@ Module mdGlobal
             ' Maximum is set before Value because a Value above Maximum throws. Errors are
             ' swallowed so a bad count never stops the caller. With per=5 and max=3 the bar keeps
             ' its old value, but Maximum is already 3.
-            frmMain.ToolStripProgressBar1.Maximum = CInt(max)
-            frmMain.ToolStripProgressBar1.Value = CInt(per)
+            frmMain.ToolStripProgressBar1.Maximum = max
+            frmMain.ToolStripProgressBar1.Value = per
         Catch ex As Exception
         End Try
     End Sub
@@ -151,10 +149,8 @@ Module mdGlobal
     End Sub
 
     Public Function BytesToFloat(ByVal eep() As Byte, ByVal eep_index As UInt16) As Single
-        Dim value As Single
         ' Reads in machine order, so this is the inverse of FloatToBytes, not SingleToBytes.
-        value = BitConverter.ToSingle(eep, eep_index)
-        Return value
+        Return BitConverter.ToSingle(eep, eep_index)
     End Function
 
     Public Sub Controls_Pressure_Set(ByVal fp As Single)

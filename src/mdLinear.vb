@@ -120,7 +120,7 @@ Module mdLinear
         Dim itemp As Byte
         Dim temp As Single
         sum = 0.0
-        For itemp = CByte(0) To power - CByte(1)
+        For itemp = 0 To power - CByte(1)
             temp = coef(itemp)
             sum = CSng(sum + temp * vx ^ itemp)
         Next itemp
@@ -146,7 +146,7 @@ Module mdLinear
         Dim ttemp As Single
         Dim sum As Single
         sum = 0.0
-        For itemp = CByte(1) To power
+        For itemp = 1 To power
             ttemp = CSng(vx(itemp))
             temp = CSng(Sum_Power(power, ttemp, coef) - sy(itemp))
             If abs(temp) > abs(sum) Then
