@@ -1,5 +1,3 @@
-Imports HartDLL.cmdb
-Imports HartDLL.cmdv7
 
 Public Class frmScan
 

@@ -1,4 +1,3 @@
-Imports HartDLL
 Imports System.ComponentModel
 Public Class frmSet_ShtAddress
     Private CurrentAddress As Byte                  '当前地址

@@ -1,4 +1,3 @@
-Imports HartDLL
 Public Class frmTemp_MfrConfig
     Private CurrentAddress As Byte
     Private Sub frmTemp_MfrConfig_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
