@@ -59,16 +59,13 @@ Public Class frmSi_Gain
             Dim fLow As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_LOW, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
             Dim fHigh As Single = HartDLL.BHDrv_PickFloat(PRESS_EEPROM.SENSOR_HIGH, m_Device_Param(addr).EEPROM(0), HartDLL.LSB_FIRST)
 
-            Dim byTmp As Byte
-
-            byTmp = m_Device_Param(addr).EEPROM(PRESS_EEPROM.SI_GAIN)
 
             Dgv1.Rows(addr).Cells(1).Value = fLow
             Dgv1.Rows(addr).Cells(2).Value = fHigh
             ' Setting SelectedIndex raises cmb_Gain_SelectedIndexChanged. No write follows because
             ' Read_Sens_Info has already set CurrentCell to Nothing. A stored byte above 7 throws
             ' here, which leaves only the gain cell blank.
-            cmb_Gain.SelectedIndex = byTmp
+            cmb_Gain.SelectedIndex = m_Device_Param(addr).EEPROM(PRESS_EEPROM.SI_GAIN)
             Dgv1.Rows(addr).Cells(4).Value = cmb_Gain.Text
 
 

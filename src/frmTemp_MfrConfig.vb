@@ -14,12 +14,10 @@ Public Class frmTemp_MfrConfig
     Private Sub Read_Temp_Mfr_Config(ByVal addr As Byte)
         Panel1.Enabled = False
         Call Disp_Percent(1, 1)
-        Dim stRslt As New T_strParam
         If m_cHartComms.Cmd_131_T(addr) Then
-            stRslt = m_Device_Param(addr)
             ' Setting Text on this drop-down list raises SelectedIndexChanged, so that handler
             ' runs first and the blocks below then set the final enabled states.
-            cmbSensorType.Text = stRslt.strTemp_Type
+            cmbSensorType.Text = m_Device_Param(addr).strTemp_Type
             With cmbSensorType
                 'Temp out use "Pt100","Pt1000","Cu50","Cu100","400ohms","4000ohms"
                 If .Text = "Pt100" Or .Text = "Pt1000" Or .Text = "Cu50" Or .Text = "Cu100" Or .Text = "400ohms" Or .Text = "4000ohms" Then
