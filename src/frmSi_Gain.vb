@@ -103,12 +103,13 @@ Public Class frmSi_Gain
         ' workers' Invoke calls and completions run while this waits.
         bCheck.Checked = False
 
-        wrkReadSensInfo.CancelAsync()
-        wrkReadCode.CancelAsync()
-
         While bShutDown
             bShutDown = False
             If wrkReadSensInfo.IsBusy Or wrkReadCode.IsBusy Then
+                ' Cancelled on each pass: a read that had ended before the close still starts
+                ' the next one when its completion runs here.
+                wrkReadSensInfo.CancelAsync()
+                wrkReadCode.CancelAsync()
                 bShutDown = True
                 Application.DoEvents()
                 System.Threading.Thread.Sleep(20)

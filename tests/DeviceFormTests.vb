@@ -280,7 +280,13 @@ Public Class DeviceFormTests
         Ui(Sub()
             Online(4)
             Dim frm As frmSi_Gain = Open(2, Main.传感器增益设置ToolStripMenuItem)
-            frm.Close()
+            ' Closed as a board's read is shown, so that read's completion comes after the close.
+            Dim closing As Boolean
+            AddHandler frm.Dgv1.CellValueChanged, Sub(sender, e)
+                                                      If Not closing Then frm.BeginInvoke(New MethodInvoker(AddressOf frm.Close))
+                                                      closing = True
+                                                  End Sub
+            WaitFor(Function() frm.IsDisposed)
             Pump(500)
             Assert.False(CType(Member(frm, "wrkReadSensInfo"), ComponentModel.BackgroundWorker).IsBusy)
             Assert.False(CType(Member(frm, "wrkReadCode"), ComponentModel.BackgroundWorker).IsBusy)
