@@ -105,7 +105,14 @@ Module mdGlobal
     End Sub
 
     Public Sub HandleComPortStatus()
-        ' m_cHartComms starts as Nothing and must be assigned before this call.
+        ' m_cHartComms starts as Nothing and must be assigned before this call. On a worker thread
+        ' (Cmd_0 reconnecting) frmMain would be a new, hidden window of that thread, so the shown
+        ' main window is told on its own thread.
+        Dim frm As frmMain = Application.OpenForms.OfType(Of frmMain)().FirstOrDefault()
+        If frm IsNot Nothing AndAlso frm.InvokeRequired Then
+            frm.BeginInvoke(New MethodInvoker(AddressOf HandleComPortStatus))
+            Return
+        End If
         frmMain.lbComPortStatus.Text = m_cHartComms.GetComPortStatusText
     End Sub
 

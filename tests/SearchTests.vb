@@ -9,8 +9,11 @@ Public Class SearchTests
     Public Sub SingleAddressSearchAddsTheDeviceWithItsTypeMenu()
         Ui(Sub()
             Dim node As TreeNode = Group()
+            Main.lbComPortStatus.Text = ""
             Main.地址1ToolStripMenuItem.PerformClick()
             WaitFor(Function() Main.DeviceList.Enabled)
+            ' The search's worker thread connects, and the shown window's status bar says so.
+            Assert.NotEmpty(Main.lbComPortStatus.Text)
             Dim device As TreeNode = node.Nodes.Cast(Of TreeNode).Single()
             Assert.Equal("地址：01  CAP01", device.Text.TrimEnd())
             Assert.Equal(2, device.ImageIndex)
