@@ -8,6 +8,10 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub New()
         InitializeComponent()
+        ' Mono raises a window's Load while it makes the window's handle, before the handle knows
+        ' its thread, so a worker that Load starts would run its Invoke on the worker's own thread.
+        ' Each window opened in this one gets its handle when it is added, and Load comes after.
+        AddHandler Controls.OfType(Of MdiClient)().Single().ControlAdded, Sub(sender, e) e.Control.Handle.ToInt64()
     End Sub
 
     'Form 重写 Dispose，以清理组件列表。

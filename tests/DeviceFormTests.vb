@@ -29,8 +29,12 @@ Public Class DeviceFormTests
     <Fact>
     Public Sub InfoWarnsOnAnEmptyFieldAndShowsAFailedWrite()
         Ui(Sub()
+            Main.ToolStripProgressBar1.Maximum = 1
             Dim frm As frmInfo = Open(4, Main.基本信息ToolStripMenuItem)
             WaitFor(Function() frm.btSet.Enabled AndAlso frm.txtTag.Text <> "")
+            ' The read that Load starts runs on the window's thread, so its four steps show in
+            ' the main window's status bar.
+            Assert.Equal(4, Main.ToolStripProgressBar1.Maximum)
             frm.txtMessage.Text = ""
             Run(frm, "Write_Info", CByte(4))
             Assert.Contains("消息不得为空！", Shown)
